@@ -42,19 +42,7 @@ Public oleDbConnection1 As New System.Data.OleDb.OleDbConnection()
 Public strConnect As String
 
 '读取或设置ini文件
-Declare Function GetPrivateProfileString Lib "kernel32" Alias _
-    "GetPrivateProfileStringA" (ByVal lpApplicationName As String, _
-    ByVal lpKeyName As String, _
-    ByVal lpDefault As String, _
-    ByVal lpReturnedString As String, _
- ByVal nSize As Integer, _
- ByVal lpFileName As String) As Integer
-
-Declare Function WritePrivateProfileString Lib "kernel32" Alias _
-    "WritePrivateProfileStringA" (ByVal lpApplicationName As String, _
-    ByVal lpKeyName As String, _
-    ByVal lpString As String, _
-    ByVal lpFileName As String) As Integer
+' kernel32's two functions are managed ones in stubs/kernel32.vb.
 
     Public Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As String
         Dim sINIFile As String
