@@ -108,7 +108,6 @@ Public Class czyglsz
             Me.DataGridView1.Columns(2).HeaderText = "手机"
             Me.DataGridView1.Columns(0).Width = 100
             Me.DataGridView1.Columns(1).Width = 100
-            Me.DataGridView1.Columns(2).Width = 0
             Me.DataGridView1.Columns(2).Visible = False
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
@@ -138,7 +137,6 @@ Public Class czyglsz
             Me.DataGridView2.Columns(2).HeaderText = "手机"
             Me.DataGridView2.Columns(0).Width = 100
             Me.DataGridView2.Columns(1).Width = 100
-            Me.DataGridView2.Columns(2).Width = 0
             Me.DataGridView2.Columns(2).Visible = False
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
@@ -180,7 +178,6 @@ Public Class czyglsz
             Me.DataGridView3.Columns(2).Width = 80
             Me.DataGridView3.Columns(3).Width = 80
             Me.DataGridView3.Columns(4).Width = 80
-            Me.DataGridView3.Columns(5).Width = 0
             Me.DataGridView3.Columns(5).Visible = False
             ' Replaces the shown id with 1..n in grid order; with three links the first column
             ' reads 1, 2, 3 whatever the stored ids are.

@@ -52,11 +52,8 @@ Public Class czyset
             DataGridView1.Columns(0).Width = CInt(65 * DataGridView1.Width / 230)
             DataGridView1.Columns(1).Width = CInt(80 * DataGridView1.Width / 230)
             DataGridView1.Columns(2).Width = CInt(85 * DataGridView1.Width / 230)
-            DataGridView1.Columns(3).Width = 0
             DataGridView1.Columns(3).Visible = False
-            DataGridView1.Columns(4).Width = 0
             DataGridView1.Columns(4).Visible = False
-            DataGridView1.Columns(5).Width = 0
             DataGridView1.Columns(5).Visible = False
             DataGridView1.Refresh()
             If DataGridView1.Rows.Count > 1 Then

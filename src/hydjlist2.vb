@@ -100,9 +100,6 @@ Public Class hydjlist2
             DataGridView1.Columns(3).Width = 100 * DataGridView1.Width / 370
             ' Columns 4 to 6 are hidden but still read by the colouring loop below, so the SELECT
             ' column order must stay as written.
-            DataGridView1.Columns(4).Width = 0
-            DataGridView1.Columns(5).Width = 0
-            DataGridView1.Columns(6).Width = 0
             DataGridView1.Columns(4).Visible = False
             DataGridView1.Columns(5).Visible = False
             DataGridView1.Columns(6).Visible = False

@@ -76,9 +76,6 @@ Public Class qunzuset
             DataGridView1.Columns(1).Width = 120
             DataGridView1.Columns(2).Width = 60
             DataGridView1.Columns(3).Width = 60
-            DataGridView1.Columns(4).Width = 0
-            DataGridView1.Columns(5).Width = 0
-            DataGridView1.Columns(6).Width = 0
 
             DataGridView1.Columns(4).Visible = False
             DataGridView1.Columns(5).Visible = False

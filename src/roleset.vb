@@ -62,7 +62,6 @@ Public Class roleset
             DataGridView1.Columns(0).Width = 40
             DataGridView1.Columns(1).Width = 120
             DataGridView1.Columns(2).Width = 60
-            DataGridView1.Columns(3).Width = 0
             DataGridView1.Columns(3).Visible = False
 
             For i As Integer = 0 To DataGridView1.Rows.Count - 1

@@ -149,7 +149,6 @@ Public Class shiwuchulibl1
             DataGridView1.Columns(11).Width = 40
             DataGridView1.Columns(12).Width = 80
             ' Column 13 is hidden, not removed, because the status loop still reads it.
-            DataGridView1.Columns(13).Width = 0
             DataGridView1.Columns(13).Visible = False
             ' The loop is 1-based, so cell 0 shows a running number in place of swid. Status codes
             ' 10, 0 and -1 map to finished, in progress and voided.

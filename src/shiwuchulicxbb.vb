@@ -140,7 +140,6 @@ Public Class shiwuchulicxbb
             DataGridView1.Columns(10).Width = 80
             DataGridView1.Columns(11).Width = 40
             DataGridView1.Columns(12).Width = 80
-            DataGridView1.Columns(13).Width = 0
             DataGridView1.Columns(13).Visible = False
             Dim recordbegin As Integer = 1
             Dim recordend As Integer = mytable1.Rows.Count

@@ -156,7 +156,6 @@ Public Class shiwuchulixg
             DataGridView1.Columns(10).Width = 80
             DataGridView1.Columns(11).Width = 40
             DataGridView1.Columns(12).Width = 80
-            DataGridView1.Columns(13).Width = 0
             DataGridView1.Columns(13).Visible = False
 
             ' Writing to Cells(0) replaces the shown swid with a 1-based row number. For example,

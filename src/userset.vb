@@ -97,13 +97,6 @@ Public Class userset
             DataGridView1.Columns(0).Width = 40
             DataGridView1.Columns(1).Width = 80
             DataGridView1.Columns(2).Width = 95
-            DataGridView1.Columns(3).Width = 0
-            DataGridView1.Columns(4).Width = 0
-            DataGridView1.Columns(5).Width = 0
-            DataGridView1.Columns(6).Width = 0
-            DataGridView1.Columns(7).Width = 0
-            DataGridView1.Columns(8).Width = 0
-            DataGridView1.Columns(9).Width = 0
             DataGridView1.Columns(3).Visible = False
             DataGridView1.Columns(4).Visible = False
             DataGridView1.Columns(5).Visible = False
