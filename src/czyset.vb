@@ -126,8 +126,9 @@ Public Class czyset
                 mycommand2.ExecuteNonQuery()
             Else
                 mycommand2.Connection = oleDbConnection1
-                mycommand2.CommandText = "update bm_dw set hydqz=?"
+                mycommand2.CommandText = "update bm_dw set hydqz=? where bmid=?"
                 mycommand2.Parameters.AddWithValue("@hydqz", getczybmxx(BMBM, 2))
+                mycommand2.Parameters.AddWithValue("@bmid", CInt(getczybmxx(BMBM, 1)))
                 mycommand2.ExecuteNonQuery()
             End If
             For i = 0 To DataGridView1.RowCount - 1
