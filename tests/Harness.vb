@@ -143,4 +143,10 @@ Public Module Harness
         Pump()
         Return Global.会议管理系统.My.MyProject.Forms.hydjmain
     End Function
+
+    ''' <summary>Makes a cell of the grid current and raises CellClick, as a click on the cell does.</summary>
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal column As Integer = 0)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        raise(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
+    End Sub
 End Module
