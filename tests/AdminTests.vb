@@ -25,7 +25,7 @@ Public Class AdminTests
         Next
     End Sub
 
-    ' Gives operator czybm a login name, a password and a role in 操作员设置, as the user does.
+    ' Gives the person a login name, a password and a role in 操作员设置, as the user does.
     Private Sub setoperator(ByVal f As czyset, ByVal czy As String, ByVal dlm As String, ByVal pwd As String, ByVal role As String)
         ClickCell(f.DataGridView1, rowof(f.DataGridView1, 1, czy))
         f.czydlmbox.Text = dlm
@@ -48,7 +48,7 @@ Public Class AdminTests
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员修改操作员信息zhangsan'"))
     End Sub
 
-    ' Issue 6, slip 2: saving an operator again rewrote the prefix of every bm_dw row, the unit's too.
+    ' Saving an operator again sets the prefix of his department's bm_dw row alone, not the unit's.
     <Fact>
     Public Sub SavingAnOperatorAgainSetsOnlyHisDepartmentsPrefix()
         staff(2, "张三")
@@ -152,6 +152,26 @@ Public Class AdminTests
         Assert.False(main.PictureBox8.Enabled)
         Assert.False(main.操作员设置ToolStripMenuItem.Enabled)
         Assert.False(main.权限设置ToolStripMenuItem.Enabled)
+    End Sub
+
+    ' roleset and qunzuset list their flags with CASE on SQL Server and with iif on Access.
+    <Fact>
+    Public Sub InSqlServerModeRolesAndGroupsShowTheirFlags()
+        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        Sql("insert into bm_qz (qzmc, gybj, qybj, czybm, qz) values ('值班组', 1, 0, 1, '办公室')", "hyinfo")
+        Dim main As hydjmain = Login()
+        Assert.Equal("sql", Module1.sjklx)
+        main.权限设置ToolStripMenuItem.PerformClick()
+        Pump()
+        Dim r As DataGridViewRow = Global.会议管理系统.My.MyProject.Forms.roleset.DataGridView1.Rows(0)
+        Assert.Equal({"系统管理员", "是"}, {r.Cells(1).Value, r.Cells(2).Value})
+        main.人员群组设置ToolStripMenuItem.PerformClick()
+        Pump()
+        r = Global.会议管理系统.My.MyProject.Forms.qunzuset.DataGridView1.Rows(0)
+        Assert.Equal({"值班组", "是", "否"}, {r.Cells(1).Value, r.Cells(2).Value, r.Cells(3).Value})
     End Sub
 
     <Fact>
@@ -262,6 +282,23 @@ Public Class AdminTests
         Assert.Contains("删除群组成功！", Messages)
         Assert.Equal(0L, Sql("select count(*) from bm_qz"))
         Assert.Equal(0, f.DataGridView1.Rows.Count)
+    End Sub
+
+    ' Other operators' groups are listed only when shared, and only their owner may save or delete them.
+    <Fact>
+    Public Sub AnotherOperatorsSharedGroupIsListedReadOnly()
+        staff(2, "张三")
+        Sql("insert into bm_qz (qzmc, gybj, qybj, czybm, qz) values ('公用组', 1, 1, 2, '办公室'), ('私有组', 0, 1, 2, '张三')")
+        Login().人员群组设置ToolStripMenuItem.PerformClick()
+        Dim f As qunzuset = Global.会议管理系统.My.MyProject.Forms.qunzuset
+        Pump()
+        Assert.Equal(1, f.DataGridView1.Rows.Count)
+        ClickCell(f.DataGridView1, 0)
+        Assert.Equal("公用组", f.qzmcbox.Text)
+        Assert.Equal({"办公室"}, f.ryxzdgv.CheckedItems.Cast(Of Object).Select(Function(o) o.ToString).ToArray())
+        Assert.False(f.PictureBox3.Enabled)
+        Assert.False(f.PictureBox2.Enabled)
+        Assert.False(f.CheckBox1.Enabled)
     End Sub
 
     <Fact>
