@@ -188,7 +188,7 @@ Public Class hydjmain
             i2 = i2 + i1
             ' Str puts a leading space before non-negative numbers, which Trim removes. With i3 =
             ' 123 and i1 = 16: 123 Mod 16 = 11, plus 16 is 27, so str2 = "12327".
-            str2 = Trim(Str(i3)) + Trim(Str(i2))
+            str2 = Trim(Microsoft.VisualBasic.Str(i3)) + Trim(Microsoft.VisualBasic.Str(i2))
             If str2 <> softzcm Then
                 Dim cd As New OleDb.OleDbCommand
                 conntosql()
