@@ -51,6 +51,7 @@ Public Class hydjset
         Try
             setwinpostion(Me)
             Dim inifile As String = Application.StartupPath + "\sms.ini"
+            Dim sjklx As String
             sjklx = GetINI("基本配置", "数据库类型", "", inifile)
             If sjklx = "sql" Then
                 RadioButton1.Checked = True
@@ -147,6 +148,7 @@ Public Class hydjset
         Try
             If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim inifile As String = OpenFileDialog1.FileName()
+                Dim sjklx As String
                 sjklx = GetINI("基本配置", "数据库类型", "", inifile)
                 If sjklx = "sql" Then
                     RadioButton1.Checked = True
