@@ -46,4 +46,75 @@ Public Class LoginTests
         Assert.True(Global.会议管理系统.My.MyProject.Forms.LoginForm1.Visible)
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = 'admin登录失败'"))
     End Sub
+
+    <Fact>
+    Public Sub EnterInThePasswordBoxLogsAnOperatorInWithHisDepartment()
+        Sql("insert into bm_czy (czybm, czy, czydlm, pwd, rid, bmid, sjhm, px, qybj) values (2, '张三', 'zhangsan', '123', 1, 1, '13900000001', 1, 1)")
+        Dim f As LoginForm1 = Global.会议管理系统.My.MyProject.Forms.LoginForm1
+        f.Show()
+        Pump()
+        f.UsernameTextBox.Text = "zhangsan"
+        f.PasswordTextBox.Text = "123"
+        PressKey(f.PasswordTextBox, ChrW(13))
+        Pump()
+        Assert.True(Global.会议管理系统.My.MyProject.Forms.hydjmain.Visible)
+        Assert.False(f.Visible)
+        Assert.Equal("办公室", Module1.czybmmc_qj)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where czybm = 2 and nr = '张三登录系统'"))
+    End Sub
+
+    <Fact>
+    Public Sub SqlServerModeLogsInToHyinfo()
+        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        Dim main As hydjmain = Login()
+        Assert.True(main.Visible)
+        Assert.Empty(Messages)
+        Assert.Equal("sql", Module1.sjklx)
+        Assert.True(main.发送短信ToolStripMenuItem.Enabled)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '登录系统'", "hyinfo"))
+        Assert.Equal(0L, Sql("select count(*) from dj_log"))
+    End Sub
+
+    <Fact>
+    Public Sub SavedPasswordLogsInByItselfAtTheNextStart()
+        Dim f As LoginForm1 = Global.会议管理系统.My.MyProject.Forms.LoginForm1
+        f.Show()
+        Pump()
+        f.UsernameTextBox.Text = "admin"
+        f.PasswordTextBox.Text = "admin"
+        f.zddlBox.Checked = True
+        Click(f.PictureBox1)
+        Pump()
+        Dim main As hydjmain = Global.会议管理系统.My.MyProject.Forms.hydjmain
+        Assert.True(main.Visible)
+        Assert.Equal(Module1.ascg("admin"), Global.会议管理系统.My.MySettings.Default("zddlmm"))
+        main.Close()
+        Pump()
+
+        f = Global.会议管理系统.My.MyProject.Forms.LoginForm1
+        f.Show()
+        Pump(2500)
+        Assert.Equal("admin", f.UsernameTextBox.Text)
+        Assert.True(f.zddlBox.Checked)
+        Assert.True(Global.会议管理系统.My.MyProject.Forms.hydjmain.Visible)
+        Assert.Equal(2L, Sql("select count(*) from dj_log where nr = '登录系统'"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelClosesTheLoginWindowAndKeepsItsPlace()
+        Dim f As LoginForm1 = Global.会议管理系统.My.MyProject.Forms.LoginForm1
+        f.Show()
+        Pump()
+        f.Location = New Point(250, 180)
+        Click(f.PictureBox2)
+        Pump()
+        Assert.True(f.IsDisposed)
+        Assert.Equal("250", Global.会议管理系统.My.MySettings.Default("lpleft"))
+        Assert.Equal("180", Global.会议管理系统.My.MySettings.Default("lptop"))
+        Assert.False(Application.OpenForms.OfType(Of hydjmain).Any())
+        Assert.Equal(0L, Sql("select count(*) from dj_log"))
+    End Sub
 End Class
