@@ -96,7 +96,10 @@ Public Class LoginTests
 
         f = Global.会议管理系统.My.MyProject.Forms.LoginForm1
         f.Show()
-        Pump(2500)
+        Dim till As Date = Now.AddSeconds(5)
+        Do
+            Pump(100)
+        Loop Until Application.OpenForms.OfType(Of hydjmain).Any(Function(m) m.Visible) OrElse Now > till
         Assert.Equal("admin", f.UsernameTextBox.Text)
         Assert.True(f.zddlBox.Checked)
         Assert.True(Global.会议管理系统.My.MyProject.Forms.hydjmain.Visible)

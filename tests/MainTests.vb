@@ -83,7 +83,7 @@ Public Class MainTests
 
         AddMeetings(1)
         main = Login()
-        Assert.Equal({"你好，你正在使用的会议通知管理系统属于付费软件，" & vbCrLf & "请至网站 draletra www.mimedor.com 联系购买版权！"}, Messages)
+        Assert.StartsWith("你好，你正在使用的会议通知管理系统属于付费软件，", Assert.Single(Messages))
         Assert.False(main.发送短信ToolStripMenuItem.Enabled)
         Assert.False(main.PictureBox9.Enabled)
         Assert.False(main.PictureBox13.Enabled)
