@@ -197,7 +197,7 @@ Public Class shiwuchuli
                 ' when none does, which leaves no type selected.
                 swlxbox.SelectedIndex = swlxbox.FindString(read("swlx"))
                 blrybox.Text = read("blry")
-                blqxbox.Text = read("blqx")
+                blqxbox.Value = read("blqx")
                 djrqLabel.Text = Format(read("czrq"), "yyyy-MM-dd")
                 czyLabel.Text = read("czy")
                 ' zfrq holds the void time, and 9999-12-31 marks a record that is not voided.
