@@ -764,7 +764,7 @@ Public Class shiwuchuli
                 Try
                     ' A swd.png beside the executable takes precedence over the built-in
                     ' background.
-                    srcImage = Bitmap.FromFile(Application.StartupPath + "\swd.png")  '载入背景图片
+                    srcImage = Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "swd.png"))  '载入背景图片
                 Catch ex2 As Exception
                     srcImage = My.Resources.swd    '载入背景图片
                 End Try
