@@ -819,7 +819,6 @@ Public Class shiwuchuli
                 e.Graphics.DrawString(tmpblqx, gdFont, Brushes.Black, bag_blqx, bag_blqx_y)   '打印办理期限
 
                 ' Content prints in a 500 × 150 box, and the unfitted rest waits in nextpagestr1.
-                ' The HasMorePages value set here is replaced by the notes result below.
                 nextpagestr1 = tmpswnr    '打印事务内容
                 e.Graphics.MeasureString(nextpagestr1, gdFont, New SizeF(500.0F, 150.0F), StringFormat.GenericTypographic, charsFitted, linesFilled)
                 e.Graphics.DrawString(nextpagestr1.Substring(0, charsFitted), gdFont, Brushes.Black, New RectangleF(bag_swnr, bag_swnr_y, 500, 150), StringFormat.GenericTypographic)
@@ -834,7 +833,7 @@ Public Class shiwuchuli
                 e.Graphics.MeasureString(nextpagestr, gdFont, New SizeF(500.0F, 200.0F), StringFormat.GenericTypographic, charsFitted, linesFilled)
                 e.Graphics.DrawString(nextpagestr.Substring(0, charsFitted), gdFont, Brushes.Black, New RectangleF(bag_swblqk, bag_swblqk_y, 500, 200), StringFormat.GenericTypographic)
                 nextpagestr = nextpagestr.Substring(charsFitted)
-                e.HasMorePages = nextpagestr.Length > 0
+                e.HasMorePages = nextpagestr.Length > 0 Or nextpagestr1.Length > 0
 
             End If
             myread.Close()
