@@ -1079,6 +1079,7 @@ Public Class shiwuchuli
                 comm1.Parameters.AddWithValue("@swbh", tmpswbh)
                 comm1.Parameters.AddWithValue("@blqk", Trim(swblqkbox.Text))
                 comm1.ExecuteNonQuery()
+                swblqkbox.ReadOnly = True
             End If
             MsgBox("事务登记保存成功！", MsgBoxStyle.Information, "提示信息")
         Catch ex As Exception
