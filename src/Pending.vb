@@ -31,10 +31,6 @@ Public Class hydjsmsbirthday
     Inherits System.Windows.Forms.Form
 End Class
 
-Public Class shiwudanprn1
-    Inherits System.Windows.Forms.Form
-End Class
-
 Public Class dxxs
     Inherits System.Windows.Forms.Form
     Friend WithEvents Label1 As New Label
