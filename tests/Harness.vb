@@ -149,4 +149,36 @@ Public Module Harness
         grid.CurrentCell = grid.Rows(row).Cells(column)
         raise(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
     End Sub
+
+    ''' <summary>Raises the control's MouseDoubleClick with the left button, as a double-click on a grid row does.</summary>
+    Public Sub MouseDoubleClick(ByVal c As Control)
+        raise(c, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+    End Sub
+
+    Public PreviewPages As New List(Of Image)
+    Private WithEvents previewcatcher As Timer
+
+    ''' <summary>Arms a catch for the next print preview: once drawn, its pages go to PreviewPages and it closes.</summary>
+    Public Sub CatchPreview()
+        PreviewPages.Clear()
+        previewcatcher = New Timer With {.Interval = 100}
+        previewcatcher.Start()
+    End Sub
+
+    Private Sub previewcatcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles previewcatcher.Tick
+        For Each d As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
+            Dim pages As Printing.PreviewPageInfo() = CType(GetType(PrintPreviewControl).GetField("page_infos", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d.PrintPreviewControl), Printing.PreviewPageInfo())
+            If Not d.Visible OrElse pages Is Nothing Then Continue For
+            PreviewPages.AddRange(pages.Select(Function(p) CType(New Bitmap(p.Image), Image)))
+            previewcatcher.Stop()
+            d.Close()
+        Next
+    End Sub
+
+    ''' <summary>Drags the control with the left mouse button by dx, dy pixels: down, move, up.</summary>
+    Public Sub Drag(ByVal c As Control, ByVal dx As Integer, ByVal dy As Integer)
+        raise(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        raise(c, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5 + dx, 5 + dy, 0))
+        raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5 + dx, 5 + dy, 0))
+    End Sub
 End Module
