@@ -10,7 +10,6 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class shiwudanprn1
     Inherits System.Windows.Forms.Form
-    Public printers As New PrinterSettings
     Public WithEvents PrintDoc As New PrintDocument
     Dim backImage As Image
 
@@ -254,20 +253,9 @@ Public Class shiwudanprn1
         End Try
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
-        Try
-            settoorder(NumericUpDown1.Value, NumericUpDown2.Value)
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
-    Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
-        Try
-            settoorder(NumericUpDown1.Value, NumericUpDown2.Value)
-        Catch ex As Exception
-
-        End Try
+    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged
+        '位置移动：左边、上边的偏移
+        settoorder(NumericUpDown1.Value, NumericUpDown2.Value)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
