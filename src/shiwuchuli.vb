@@ -197,7 +197,7 @@ Public Class shiwuchuli
                 ' when none does, which leaves no type selected.
                 swlxbox.SelectedIndex = swlxbox.FindString(read("swlx"))
                 blrybox.Text = read("blry")
-                blqxbox.Text = read("blqx")
+                blqxbox.Value = read("blqx")
                 djrqLabel.Text = Format(read("czrq"), "yyyy-MM-dd")
                 czyLabel.Text = read("czy")
                 ' zfrq holds the void time, and 9999-12-31 marks a record that is not voided.
@@ -764,7 +764,7 @@ Public Class shiwuchuli
                 Try
                     ' A swd.png beside the executable takes precedence over the built-in
                     ' background.
-                    srcImage = Bitmap.FromFile(Application.StartupPath + "\swd.png")  '载入背景图片
+                    srcImage = Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "swd.png"))  '载入背景图片
                 Catch ex2 As Exception
                     srcImage = My.Resources.swd    '载入背景图片
                 End Try
@@ -819,7 +819,6 @@ Public Class shiwuchuli
                 e.Graphics.DrawString(tmpblqx, gdFont, Brushes.Black, bag_blqx, bag_blqx_y)   '打印办理期限
 
                 ' Content prints in a 500 × 150 box, and the unfitted rest waits in nextpagestr1.
-                ' The HasMorePages value set here is replaced by the notes result below.
                 nextpagestr1 = tmpswnr    '打印事务内容
                 e.Graphics.MeasureString(nextpagestr1, gdFont, New SizeF(500.0F, 150.0F), StringFormat.GenericTypographic, charsFitted, linesFilled)
                 e.Graphics.DrawString(nextpagestr1.Substring(0, charsFitted), gdFont, Brushes.Black, New RectangleF(bag_swnr, bag_swnr_y, 500, 150), StringFormat.GenericTypographic)
@@ -834,7 +833,7 @@ Public Class shiwuchuli
                 e.Graphics.MeasureString(nextpagestr, gdFont, New SizeF(500.0F, 200.0F), StringFormat.GenericTypographic, charsFitted, linesFilled)
                 e.Graphics.DrawString(nextpagestr.Substring(0, charsFitted), gdFont, Brushes.Black, New RectangleF(bag_swblqk, bag_swblqk_y, 500, 200), StringFormat.GenericTypographic)
                 nextpagestr = nextpagestr.Substring(charsFitted)
-                e.HasMorePages = nextpagestr.Length > 0
+                e.HasMorePages = nextpagestr.Length > 0 Or nextpagestr1.Length > 0
 
             End If
             myread.Close()
@@ -1080,6 +1079,7 @@ Public Class shiwuchuli
                 comm1.Parameters.AddWithValue("@swbh", tmpswbh)
                 comm1.Parameters.AddWithValue("@blqk", Trim(swblqkbox.Text))
                 comm1.ExecuteNonQuery()
+                swblqkbox.ReadOnly = True
             End If
             MsgBox("事务登记保存成功！", MsgBoxStyle.Information, "提示信息")
         Catch ex As Exception
