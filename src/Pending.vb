@@ -1,8 +1,4 @@
 ' Bare forms for the windows that hydjmain opens and that are written in full by their own issues.
-Public Class AboutBox1
-    Inherits System.Windows.Forms.Form
-End Class
-
 Public Class dxjsjk
     Inherits System.Windows.Forms.Form
 End Class
