@@ -145,7 +145,7 @@ Public Class hydjnew
                 Me.hybhLabel.Text = drm.Item("hybh")
                 Me.hymcbox.Text = drm.Item("hymc")
                 Me.tzdwbox.Text = drm.Item("tzdw")
-                Me.hysjbox.Text = drm.Item("hysj")
+                Me.hysjbox.Value = drm.Item("hysj")
                 Me.jhrbox.Text = drm.Item("jhr")
                 ' FindString matches on a prefix and returns -1 when nothing matches, which clears
                 ' the selection.

@@ -1,0 +1,195 @@
+Imports 会议管理系统
+
+''' <summary>Meetings: registration (hydjnew), its lists and the meeting-sheet layout.</summary>
+Public Class MeetingTests
+    Public Sub New()
+        Fresh()
+    End Sub
+
+    Private ReadOnly Property Forms As Global.会议管理系统.My.MyProject.MyForms
+        Get
+            Return Global.会议管理系统.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Two people in 办公室 and one in a second department, with mobile numbers.</summary>
+    Private Sub Staff(Optional ByVal db As String = "sysdb")
+        Sql("insert into bm_bm (bmid, bmmc, bmdm, px, qybj) values (2, '财务科', 'CWK', 2, 1);" &
+            "insert into bm_czy (czybm, czy, czydlm, pwd, rid, bmid, sjhm, px, qybj) values " &
+            "(2, '张三', 'zs', '1', 1, 1, '13800000001', 1, 1), (3, '李四', 'ls', '1', 1, 1, '13800000002', 2, 1), " &
+            "(4, '王五', 'ww', '1', 1, 2, '13800000003', 1, 1)", db)
+    End Sub
+
+    ''' <summary>Opens 会议登记 from the main window's tile and fills the meeting's fields.</summary>
+    Private Function NewMeeting(ByVal main As hydjmain, ByVal hysj As Date) As hydjnew
+        Click(main.PictureBox7)
+        Pump()
+        Dim f As hydjnew = Forms.hydjnew
+        f.hymcbox.Text = "防汛工作会议"
+        f.tzdwbox.Text = "县政府办"
+        f.zclgbox.Text = "刘县长"
+        f.ldhmbox.Text = "0551-1234567"
+        f.hydzbox.Text = "三楼会议室"
+        f.hynrbox.Text = "布置防汛工作。"
+        f.hysjbox.Value = hysj
+        Return f
+    End Function
+
+    Private Shared Function Names(ByVal ParamArray items() As String) As HashSet(Of String)
+        Return New HashSet(Of String)(items)
+    End Function
+
+    ''' <summary>The first column of the rows, as a set.</summary>
+    Private Shared Function Names(ByVal t As DataTable) As HashSet(Of String)
+        Return New HashSet(Of String)(t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Function
+
+    ''' <summary>Checks the named entries in the participant picker and takes them (确定).</summary>
+    Private Sub Pick(ByVal f As hydjnew, ByVal ParamArray names() As String)
+        Click(f.PictureBox5)
+        For i As Integer = 0 To f.ryxzdgv.Items.Count - 1
+            If names.Contains(Trim(f.ryxzdgv.Items(i).ToString)) Then f.ryxzdgv.SetItemChecked(i, True)
+        Next
+        Click(f.PictureBox10)
+    End Sub
+
+    <Fact>
+    Public Sub RegisterAMeetingGivesTheNextNumberAndRemindsTheParticipants()
+        Staff()
+        Dim main As hydjmain = Login()
+        Dim f As hydjnew = NewMeeting(main, Today.AddDays(2).AddHours(9))
+        Assert.Equal("管理员", f.czyLabel.Text)
+        Assert.Equal({"办公室", "张三", "李四", "财务科", "王五"}, f.ryxzdgv.Items.Cast(Of String).Select(Function(s) Trim(s)).ToArray())
+        Pick(f, "张三", "王五")
+        Assert.Equal("张三,王五", f.cjrbox.Text)
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Equal("BH_1", f.hybhLabel.Text)
+        Assert.Contains("登记保存成功，会议单号（BH_1），是否接着打印？", Messages)
+        Dim m As DataRow = Rows("select * from dj_hydjb").Rows(0)
+        Assert.Equal("防汛工作会议", m("hymc"))
+        Assert.Equal("三楼会议室", m("hydz"))
+        Assert.Equal(Today.AddDays(2).AddHours(9), m("hysj"))
+        Assert.Equal(2L, Sql("select blz from bm_dw where bmid = -100"))
+        Dim t As DataTable = Rows("select rwdx, rwdx_sj, rwmc, qsrq, zzrq from dj_task where hybh = 'BH_1' order by rwdx")
+        Assert.Equal(Names("张三", "王五"), Names(t))
+        Assert.Equal(Today.AddDays(2).AddHours(8), t.Rows(0)("qsrq"))
+        Assert.Equal(Today.AddDays(2).AddHours(9), t.Rows(0)("zzrq"))
+        Assert.Equal("县政府办通知：" & Format(Today.AddDays(2).AddHours(9), "yyyy-MM-dd HH:mm") & "在三楼会议室开会,内容布置防汛工作，请你参加该会议。", t.Rows(0)("rwmc"))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员新建会议登记表BH_1'"))
+    End Sub
+
+    ''' <summary>Points sms.ini at the local server in SQL Server mode, as 参数设置 writes it.</summary>
+    Private Sub SqlServerMode()
+        Dim ini As String = Folder & "\sms.ini"
+        Module1.WriteINI("基本配置", "数据库类型", "sql", ini)
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", ini)
+        Module1.WriteINI("基本配置", "SQL用户", "hy", ini)
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), ini)
+    End Sub
+
+    <Fact>
+    Public Sub RegisterAMeetingInSqlServerModeByDepartment()
+        SqlServerMode()
+        Staff("hyinfo")
+        Dim main As hydjmain = Login()
+        Assert.Equal("sql", Module1.sjklx)
+        Dim f As hydjnew = NewMeeting(main, Today.AddDays(1).AddHours(15))
+        f.bmbmbox.SelectedItem = "办公室"
+        Pick(f, "办公室")
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Equal("BH_1", f.hybhLabel.Text)
+        Assert.Equal(1L, Sql("select count(*) from dj_hydjb where hybh = 'BH_1' and cjr = '办公室'", "hyinfo"))
+        Assert.Equal(0L, Sql("select count(*) from dj_hydjb"))
+        Dim t As DataTable = Rows("select rwdx, qsrq, zfrq from dj_task order by rwdx", "hyinfo")
+        Assert.Equal(Names("张三", "李四"), Names(t))
+        Assert.Equal(Today.AddDays(1).AddHours(14), t.Rows(0)("qsrq"))
+        Assert.Equal(New Date(9999, 12, 31), t.Rows(0)("zfrq"))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员新建会议登记表BH_1'", "hyinfo"))
+    End Sub
+
+    ''' <summary>Registers a meeting through the program and closes the window; returns its number.</summary>
+    Private Function Registered(ByVal main As hydjmain, ByVal hysj As Date, ByVal ParamArray names() As String) As String
+        Dim f As hydjnew = NewMeeting(main, hysj)
+        Pick(f, names)
+        Click(f.PictureBox8)
+        Pump()
+        Dim hybh As String = f.hybhLabel.Text
+        Click(f.PictureBox3)
+        Pump()
+        Return hybh
+    End Function
+
+    ''' <summary>Opens a saved meeting in 会议登记 as the list windows do.</summary>
+    Private Function Open(ByVal hybh As String) As hydjnew
+        Module1.curselecthybh = hybh
+        Forms.hydjnew.Show()
+        Pump()
+        Return Forms.hydjnew
+    End Function
+
+    <Fact>
+    Public Sub ChangingTimePlaceOrPeopleIssuesTheTasksAgain()
+        Staff()
+        Dim main As hydjmain = Login()
+        Dim t0 As Date = Today.AddDays(3).AddHours(10)
+        Dim hybh As String = Registered(main, t0, "张三")
+        Dim f As hydjnew = Open(hybh)
+        Assert.Equal("防汛工作会议", f.hymcbox.Text)
+        Assert.Equal("张三", f.cjrbox.Text)
+        Assert.Equal(t0, f.hysjbox.Value)
+        f.hymcbox.Text = "防汛抗旱工作会议"
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Contains("保存成功！", Messages)
+        Assert.Equal("防汛抗旱工作会议", Sql("select hymc from dj_hydjb"))
+        Assert.Equal(1L, Sql("select count(*) from dj_task"))
+        f.hysjbox.Value = t0.AddHours(4)
+        Pick(f, "李四")
+        Click(f.PictureBox8)
+        Pump()
+        Dim t As DataTable = Rows("select rwdx, qsrq, zfrq, czybm_zfr from dj_task order by rwid")
+        Assert.Equal(3, t.Rows.Count)
+        Assert.True(CDate(t.Rows(0)("zfrq")) < Now.AddMinutes(1))
+        Assert.Equal(1, t.Rows(0)("czybm_zfr"))
+        Assert.Equal(Names("张三", "李四"), Names(Rows("select rwdx from dj_task where zfrq = '9999-12-31'")))
+        Assert.Equal(t0.AddHours(3), t.Rows(1)("qsrq"))
+        Assert.Equal(New Date(9999, 12, 31), t.Rows(2)("zfrq"))
+        Assert.Equal(2L, Sql("select count(*) from dj_log where nr = '管理员修改会议登记表" & hybh & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub VoidCancelsPendingSmsAndTasksAndRestoreIssuesThemAgain()
+        Staff()
+        Dim main As hydjmain = Login()
+        Dim hybh As String = Registered(main, Today.AddDays(2).AddHours(9), "张三", "李四")
+        ' A reminder the sending service has queued for the meeting, and one it has sent.
+        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt) values " &
+            "(1, '" & hybh & "', 1, now(), '张三', '13800000001', '提醒', 0), (2, '" & hybh & "', 1, now(), '李四', '13800000002', '提醒', 1)")
+        Dim f As hydjnew = Open(hybh)
+        Assert.True(f.PictureBox7.Visible)
+        Click(f.PictureBox7)
+        Pump()
+        Assert.Contains("是否作废编号（" & hybh & "）会议登记？", Messages)
+        Assert.Contains("会议登记编号" & hybh & "作废成功。", Messages)
+        Assert.True(f.PictureBox17.Visible)
+        Assert.False(f.PictureBox7.Visible)
+        Assert.Equal("1", Sql("select czybm_zf from dj_hydjb"))
+        Assert.True(CDate(Sql("select zfrq from dj_hydjb")) < Now.AddMinutes(1))
+        Assert.Equal({-3, 1}, Rows("select fszt from dj_dxtz order by id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Assert.Equal(0L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'"))
+        Click(f.PictureBox8)
+        Assert.Contains("已作废不能保存，请恢复状态后再保存！", Messages)
+        Click(f.PictureBox17)
+        Pump()
+        Assert.Contains("会议登记编号" & hybh & "已恢复正常，请及时保存！", Messages)
+        Assert.True(f.PictureBox7.Visible)
+        Assert.Equal(New Date(9999, 12, 31), Sql("select zfrq from dj_hydjb"))
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Equal(2L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'"))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员作废会议登记表" & hybh & "'"))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员恢复会议登记表状态为正常" & hybh & "'"))
+    End Sub
+End Class
