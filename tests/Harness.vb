@@ -12,6 +12,7 @@ Public Module Harness
     ''' <summary>The answer given to the next Yes/No or OK/Cancel box; Yes or OK when None.</summary>
     Public Answer As DialogResult = DialogResult.None
     Private watcher As Timer
+    Private ReadOnly answered As New List(Of Form)
     Private templateready As Boolean
 
     Public ReadOnly Property Folder As String
@@ -49,6 +50,11 @@ Public Module Harness
     ''' hyinfo anew from the schema file.
     ''' </summary>
     Public Sub Fresh()
+        ' Answered message boxes go first, newest first, while the windows that own them live.
+        For i As Integer = answered.Count - 1 To 0 Step -1
+            answered(i).Dispose()
+        Next
+        answered.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
@@ -102,6 +108,9 @@ Public Module Harness
             End If
             Answer = DialogResult.None
             f.DialogResult = result
+            ' A box left to its finalizer would reach into its owner, whose font may be gone.
+            GC.SuppressFinalize(f)
+            answered.Add(f)
         Next
     End Sub
 
@@ -143,4 +152,9 @@ Public Module Harness
         Pump()
         Return Global.会议管理系统.My.MyProject.Forms.hydjmain
     End Function
+
+    ''' <summary>Raises the control's MouseDoubleClick with the left button, as a double-click on it does.</summary>
+    Public Sub MouseDoubleClick(ByVal c As Control)
+        raise(c, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+    End Sub
 End Module

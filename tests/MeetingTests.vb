@@ -192,4 +192,141 @@ Public Class MeetingTests
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员作废会议登记表" & hybh & "'"))
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员恢复会议登记表状态为正常" & hybh & "'"))
     End Sub
+
+    ''' <summary>
+    ''' Runs the action on the window of type T once it shows: a modal window's message loop runs
+    ''' the timers, so the test acts inside it.
+    ''' </summary>
+    Private Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim w As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                   If w Is Nothing Then Return
+                                   timer.Stop()
+                                   Pump()
+                                   action(w)
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>The first page a print preview window shows.</summary>
+    Private Shared Function PreviewPage(ByVal d As PrintPreviewDialog) As Bitmap
+        Dim c As PrintPreviewControl = d.PrintPreviewControl
+        Dim pages = CType(c.GetType().GetField("page_infos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), Drawing.Printing.PreviewPageInfo())
+        Return CType(pages(0).Image, Bitmap)
+    End Function
+
+    ''' <summary>Whether anything dark is drawn in the box at (x, y) mm, 20 mm wide and 4 mm high.</summary>
+    Private Shared Function Ink(ByVal page As Bitmap, ByVal x As Integer, ByVal y As Integer) As Boolean
+        For px As Integer = CInt(x * 3.93701) To CInt((x + 20) * 3.93701)
+            For py As Integer = CInt(y * 3.93701) To CInt((y + 4) * 3.93701)
+                If page.GetPixel(px, py).GetBrightness() < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub PrintAndPreviewTheMeetingSheetInItsLayout()
+        Staff()
+        Dim main As hydjmain = Login()
+        Dim hybh As String = Registered(main, Today.AddDays(2).AddHours(9), "张三")
+        ' The shared layout of template 1 puts the meeting number (c4) low on the page.
+        Sql("update bm_dygs set c4x = 35, c4y = 260 where dygsbm = 1")
+        Dim f As hydjnew = Open(hybh)
+        Dim pages As Integer = 0
+        AddHandler f.PrintDoc.PrintPage, Sub() pages += 1
+        Click(f.PictureBox6)
+        Pump()
+        Assert.Contains("是否打印单号（" & hybh & "）会议登记？", Messages)
+        Assert.Equal(1, pages)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员打印会议登记表" & hybh & "'"))
+        Dim page As Bitmap = Nothing
+        WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                             page = New Bitmap(PreviewPage(d))
+                                             d.Close()
+                                         End Sub)
+        Click(f.PictureBox14)
+        Assert.NotNull(page)
+
+        Assert.True(Ink(page, 35, 260))
+        Assert.False(Ink(page, 155, 30))
+        Assert.True(Ink(page, 35, 50))
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("出错"))
+    End Sub
+
+    <Fact>
+    Public Sub SendTheMeetingSmsNowAndTheCancellationOnceVoided()
+        Staff()
+        Dim main As hydjmain = Login()
+        Dim hybh As String = Registered(main, Today.AddDays(2).AddHours(9), "张三", "李四")
+        Dim f As hydjnew = Open(hybh)
+        Click(f.PictureBox18)
+        Assert.Contains("请确认立即发送短信给会议参加人？", Messages)
+        Assert.Contains("已发送短信给参加人。", Messages)
+        Dim notice As String = "县政府办通知：" & Format(Today.AddDays(2).AddHours(9), "yyyy-MM-dd HH:mm") & "在三楼会议室开会,内容布置防汛工作，请你参加该会议。"
+        Dim t As DataTable = Rows("select jsr, jsrsj, dxnr, fszt, czybm from dj_dxtz order by id")
+        Assert.Equal(Names("张三", "李四"), Names(t))
+        Assert.Equal(Names("13800000001", "13800000002"), New HashSet(Of String)(t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("jsrsj")))))
+        Assert.All(t.Rows.Cast(Of DataRow), Sub(r)
+                                                Assert.Equal(notice, r("dxnr"))
+                                                Assert.Equal(0, r("fszt"))
+                                            End Sub)
+        Click(f.PictureBox7)
+        Pump()
+        Answer = DialogResult.No
+        Click(f.PictureBox18)
+        Assert.Contains(Messages, Function(m) m.StartsWith("该会议已作废，请确认短信提示类型："))
+        Dim cancel As String = "原县政府办定于" & Format(Today.AddDays(2).AddHours(9), "yyyy-MM-dd HH:mm") & "在三楼会议室召开的会议已因故取消，请知照。"
+        Assert.Equal(Names("张三", "李四"), Names(Rows("select jsr from dj_dxtz where dxnr = '" & cancel & "'")))
+        Answer = DialogResult.Cancel
+        Click(f.PictureBox18)
+        Assert.Equal(4L, Sql("select count(*) from dj_dxtz"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAContactUnitAndLookItUpInTheDialog()
+        Dim main As hydjmain = Login()
+        Dim f As hydjnew = NewMeeting(main, Today.AddDays(1))
+        Click(f.PictureBox23)
+        Assert.Contains("联系单位增加成功！", Messages)
+        f.ldhmbox.Text = "0551-7654321"
+        Click(f.PictureBox23)
+        Assert.Contains("联系单位修改成功！", Messages)
+        f.tzdwbox.Text = "县教育局"
+        f.zclgbox.Text = "赵局长"
+        f.hydzbox.Text = "教育局二楼"
+        Click(f.PictureBox23)
+        Assert.Equal(2L, Sql("select count(*) from bm_lxdw"))
+        Assert.Equal("0551-7654321", Sql("select lxrsj from bm_lxdw where dwmc = '县政府办'"))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员修改联系单位县政府办'"))
+        f.tzdwbox.Text = "县"
+        f.zclgbox.Text = ""
+        f.hydzbox.Text = ""
+        WhenShown(Of Dialog1)(Sub(d)
+                                  Assert.Equal("县", d.TextBox1.Text)
+                                  Assert.Equal(2, d.DataGridView1.Rows.Count)
+                                  d.TextBox1.Text = "政府"
+                                  Click(d.PictureBox2)
+                                  Assert.Equal(1, d.DataGridView1.Rows.Count)
+                                  d.DataGridView1.CurrentCell = d.DataGridView1.Rows(0).Cells(1)
+                                  MouseDoubleClick(d.DataGridView1)
+                              End Sub)
+        Click(f.PictureBox2)
+        Assert.Equal("县政府办", f.tzdwbox.Text)
+        Assert.Equal("刘县长", f.zclgbox.Text)
+        Assert.Equal("0551-7654321", f.ldhmbox.Text)
+        Assert.Equal("三楼会议室", f.hydzbox.Text)
+        f.tzdwbox.Text = "教育"
+        WhenShown(Of Dialog1)(Sub(d)
+                                  d.DataGridView1.Rows(0).Selected = True
+                                  Click(d.PictureBox1)
+                                  Assert.Equal(0, d.DataGridView1.Rows.Count)
+                                  Click(d.PictureBox8)
+                              End Sub)
+        Click(f.PictureBox2)
+
+        Assert.Contains("成功作废了  1 条联系单位信息！", Messages)
+        Assert.Equal(0L, Sql("select count(*) from bm_lxdw where dwmc = '县教育局'"))
+    End Sub
 End Class
