@@ -105,7 +105,7 @@ Public Class Dialog1
             DataGridView1.Columns.Item(2).Width = 60
             DataGridView1.Columns.Item(3).Width = 60
             DataGridView1.Columns.Item(4).Width = 100
-            DataGridView1.Columns.Item(5).Width = 0
+            DataGridView1.Columns.Item(5).Width = 5
             DataGridView1.Columns.Item(5).Visible = False
             DataGridView1.Refresh()
             DataGridView1.ResumeLayout()

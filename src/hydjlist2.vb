@@ -100,9 +100,9 @@ Public Class hydjlist2
             DataGridView1.Columns(3).Width = 100 * DataGridView1.Width / 370
             ' Columns 4 to 6 are hidden but still read by the colouring loop below, so the SELECT
             ' column order must stay as written.
-            DataGridView1.Columns(4).Width = 0
-            DataGridView1.Columns(5).Width = 0
-            DataGridView1.Columns(6).Width = 0
+            DataGridView1.Columns(4).Width = 5
+            DataGridView1.Columns(5).Width = 5
+            DataGridView1.Columns(6).Width = 5
             DataGridView1.Columns(4).Visible = False
             DataGridView1.Columns(5).Visible = False
             DataGridView1.Columns(6).Visible = False
@@ -111,6 +111,8 @@ Public Class hydjlist2
             oleDbDataAdapter1.Dispose()
             oleDbCommand1.Dispose()
             For x As Integer = 0 To DataGridView1.Rows.Count - 1
+                ' Mono's rows share the template's style object; each row takes its own copy.
+                DataGridView1.Rows(x).DefaultCellStyle = New DataGridViewCellStyle(DataGridView1.RowTemplate.DefaultCellStyle)
                 ' 9999-12-31 marks "not set". Later checks overwrite earlier ones, so cancelled
                 ' (IndianRed) beats attended (LightSeaGreen), which beats approved (LightYellow).
                 If Not Trim(Format(DataGridView1.Rows(x).Cells(4).Value, "yyyy-MM-dd")) = "9999-12-31" Then

@@ -172,15 +172,15 @@ Public Class hydjlistmain
             DataGridView1.Columns(7).Width = 100	'写入 
             ' Columns 8, 10, 11 and 16 are hidden but stay in the table. The export loops over
             ' every column, so they still appear in the spreadsheet.
-            DataGridView1.Columns(8).Width = 0	 
+            DataGridView1.Columns(8).Width = 5	 
             DataGridView1.Columns(9).Width = 60	'写入 
-            DataGridView1.Columns(10).Width = 0	'写入
-            DataGridView1.Columns(11).Width = 0	'写入
+            DataGridView1.Columns(10).Width = 5	'写入
+            DataGridView1.Columns(11).Width = 5	'写入
             DataGridView1.Columns(12).Width = 100	'写入
             DataGridView1.Columns(13).Width = 80	'写入 
             DataGridView1.Columns(14).Width = 100	'写入 
             DataGridView1.Columns(15).Width = 100	'写入 
-            DataGridView1.Columns(16).Width = 0	'写入 
+            DataGridView1.Columns(16).Width = 5	'写入 
 
             DataGridView1.Columns(8).Visible = False
             DataGridView1.Columns(10).Visible = False

@@ -126,15 +126,15 @@ Public Class hydjlistmainxg
             DataGridView1.Columns(5).Width = 110
             DataGridView1.Columns(6).Width = 100
             DataGridView1.Columns(7).Width = 100
-            DataGridView1.Columns(8).Width = 0
+            DataGridView1.Columns(8).Width = 5
             DataGridView1.Columns(9).Width = 60
-            DataGridView1.Columns(10).Width = 0
-            DataGridView1.Columns(11).Width = 0
+            DataGridView1.Columns(10).Width = 5
+            DataGridView1.Columns(11).Width = 5
             DataGridView1.Columns(12).Width = 100
             DataGridView1.Columns(13).Width = 80
             DataGridView1.Columns(14).Width = 100
             DataGridView1.Columns(15).Width = 100
-            DataGridView1.Columns(16).Width = 0
+            DataGridView1.Columns(16).Width = 5
 
             DataGridView1.Columns(8).Visible = False
             DataGridView1.Columns(10).Visible = False

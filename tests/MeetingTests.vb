@@ -304,6 +304,7 @@ Public Class MeetingTests
         f.zclgbox.Text = ""
         f.hydzbox.Text = ""
         WhenShown(Of Dialog1)(Sub(d)
+                                  Assert.DoesNotContain(Messages, Function(m) m.Contains("Width"))
                                   Assert.Equal("县", d.TextBox1.Text)
                                   Assert.Equal(2, d.DataGridView1.Rows.Count)
                                   d.TextBox1.Text = "政府"
@@ -328,5 +329,60 @@ Public Class MeetingTests
 
         Assert.Contains("成功作废了  1 条联系单位信息！", Messages)
         Assert.Equal(0L, Sql("select count(*) from bm_lxdw where dwmc = '县教育局'"))
+    End Sub
+
+    ''' <summary>A further registration of the given time, copied from BH_1 under a new number.</summary>
+    Private Sub Copy(ByVal hybh As String, ByVal hysj As Date, Optional ByVal db As String = "sysdb")
+        Sql("insert into dj_hydjb (hybh, czybm, czrq, hymc, tzdw, tzfs, hynr, jhr, ldhm, hysj, hydz, zcld, ldps, pssj, cjr, zfrq, xgrq) " &
+            "select '" & hybh & "', czybm, czrq, hymc, tzdw, tzfs, hynr, jhr, ldhm, '" & Format(hysj, "yyyy-MM-dd HH:mm") & "', hydz, zcld, ldps, pssj, '', zfrq, xgrq from dj_hydjb where hybh = 'BH_1'", db)
+    End Sub
+
+    <Fact>
+    Public Sub TodaysMeetingsListRefreshFoldScrollAndOpen()
+        Staff()
+        Dim main As hydjmain = Login()
+        Registered(main, Today.AddHours(14), "张三")
+        Copy("BH_2", Today.AddDays(1).AddHours(9))
+        Copy("BH_3", Today.AddHours(16))
+        Sql("update dj_hydjb set zfrq = now() where hybh = 'BH_3'")
+        Dim shown As Integer = Messages.Count
+        Click(main.PictureBox11)
+        Pump()
+        Assert.Equal(shown, Messages.Count)
+        Dim l As hydjlist2 = Forms.hydjlist2
+        Assert.True(l.Visible)
+        Assert.Equal(main.Top + main.Height, l.Top)
+        Assert.Equal("2", l.Label1.Text)
+        Assert.Equal({"BH_1", "BH_3"}, l.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(s) s).ToArray())
+        Dim colour = Function(hybh As String) l.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = hybh).DefaultCellStyle.BackColor
+        Assert.Equal(Color.LightSeaGreen, colour("BH_1"))
+        Assert.Equal(Color.IndianRed, colour("BH_3"))
+        Assert.False(l.PictureBox4.Visible)
+        For i As Integer = 4 To 9
+            Copy("BH_" & i, Today.AddHours(8).AddMinutes(i))
+        Next
+        Click(l.PictureBox2)
+        Assert.Equal("8", l.Label1.Text)
+        Assert.True(l.PictureBox4.Visible AndAlso l.PictureBox4.Enabled)
+        Click(l.PictureBox4)
+        Assert.Equal(1, l.DataGridView1.FirstDisplayedScrollingRowIndex)
+        Click(l.PictureBox4)
+        Assert.Equal(1, l.DataGridView1.FirstDisplayedScrollingRowIndex)
+        Click(l.PictureBox5)
+        Assert.Equal(0, l.DataGridView1.FirstDisplayedScrollingRowIndex)
+        Click(l.PictureBox6)
+        Assert.False(l.Panel1.Visible)
+        Assert.Equal(l.Panel2.Height, l.Height)
+        Click(l.PictureBox6)
+        Assert.Equal(l.Panel1.Height + l.Panel2.Height, l.Height)
+        l.DataGridView1.CurrentCell = l.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "BH_1").Cells(0)
+        MouseDoubleClick(l.DataGridView1)
+        Pump()
+        Assert.True(Forms.hydjnew.Visible)
+        Assert.Equal("BH_1", Forms.hydjnew.hybhLabel.Text)
+        Assert.Equal("张三", Forms.hydjnew.cjrbox.Text)
+        l.短信提醒ToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.True(Forms.hydjsms.Visible)
     End Sub
 End Class
