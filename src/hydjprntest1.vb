@@ -625,10 +625,9 @@ Public Class hydjprntest1
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         Try
-            ' The Text strings convert to Integer here. A blank or partial entry fails, and the
-            ' Try drops it, leaving labels where they were. Offsets run from -100 to the default
-            ' maximum of 100 pixels.
-            settoorder(Trim(NumericUpDown1.Text), Trim(NumericUpDown2.Text))
+            ' ValueChanged comes before the box shows the new text, so the values are read.
+            ' Offsets run from -100 to the default maximum of 100 pixels.
+            settoorder(NumericUpDown1.Value, NumericUpDown2.Value)
         Catch ex As Exception
 
         End Try
@@ -636,7 +635,7 @@ Public Class hydjprntest1
 
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
         Try
-            settoorder(Trim(NumericUpDown1.Text), Trim(NumericUpDown2.Text))
+            settoorder(NumericUpDown1.Value, NumericUpDown2.Value)
         Catch ex As Exception
 
         End Try

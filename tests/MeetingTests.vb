@@ -186,6 +186,7 @@ Public Class MeetingTests
         Assert.Contains("会议登记编号" & hybh & "已恢复正常，请及时保存！", Messages)
         Assert.True(f.PictureBox7.Visible)
         Assert.Equal(New Date(9999, 12, 31), Sql("select zfrq from dj_hydjb"))
+        Assert.Equal(DBNull.Value, Sql("select czybm_zf from dj_hydjb"))
         Click(f.PictureBox8)
         Pump()
         Assert.Equal(2L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'"))
@@ -384,5 +385,216 @@ Public Class MeetingTests
         l.短信提醒ToolStripMenuItem.PerformClick()
         Pump()
         Assert.True(Forms.hydjsms.Visible)
+    End Sub
+
+    ''' <summary>A cell the Excel stand-in shows in its window, by row and column from 1; Nothing past the end.</summary>
+    Private Shared Function ExcelCell(ByVal row As Integer, ByVal column As Integer) As Object
+        Dim w As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.Text = "Excel")
+        Dim g As DataGridView = CType(w.Controls(0), DataGridView)
+        If row > g.RowCount OrElse column > g.ColumnCount Then Return Nothing
+        Return g(column - 1, row - 1).Value
+    End Function
+
+    ''' <summary>Sets the grid's current row to the meeting's and selects it alone.</summary>
+    Private Shared Sub SelectMeeting(ByVal g As DataGridView, ByVal hybh As String, ByVal column As Integer)
+        For Each r As DataGridViewRow In g.Rows
+            r.Selected = CStr(r.Cells(column).Value) = hybh
+            If r.Selected Then g.CurrentCell = r.Cells(column)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SearchOpenVoidAndExportRegistrations()
+        Staff()
+        Dim main As hydjmain = Login()
+        Registered(main, Today.AddHours(15), "张三")
+        Copy("BH_2", Today.AddDays(1).AddHours(9))
+        Sql("update dj_hydjb set hymc = '预算工作会议', czrq = now() - interval '10 days' where hybh = 'BH_2'")
+        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt) values (1, 'BH_1', 1, now(), '张三', '13800000001', '提醒', 0)")
+        Click(main.PictureBox8)
+        Pump()
+        Dim l As hydjlistmainxg = Forms.hydjlistmainxg
+        Dim shown = Function() l.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+        Assert.Equal({"BH_1"}, shown())
+        l.DateTimePicker1.Value = Today.AddDays(-30)
+        Click(l.PictureBox2)
+        Assert.Equal({"BH_2", "BH_1"}, shown())
+        l.TextBox1.Text = "预算"
+        Click(l.PictureBox2)
+        Assert.Equal({"BH_2"}, shown())
+        l.ComboBox2.SelectedItem = "参加人"
+        l.TextBox1.Text = "张三"
+        Click(l.PictureBox2)
+        Assert.Equal({"BH_1"}, shown())
+        l.ComboBox2.SelectedIndex = 0
+        l.TextBox1.Text = ""
+        l.RadioButton2.Checked = True
+        l.DateTimePicker1.Value = Today
+        Click(l.PictureBox2)
+        Assert.Equal({"BH_1"}, shown())
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Width"))
+        SelectMeeting(l.DataGridView1, "BH_1", 1)
+        MouseDoubleClick(l.DataGridView1)
+        Pump()
+        Assert.Equal("BH_1", Forms.hydjnew.hybhLabel.Text)
+        Click(Forms.hydjnew.PictureBox3)
+        SelectMeeting(l.DataGridView1, "BH_1", 1)
+        Click(l.PictureBox6)
+        Assert.Contains("成功作废了  1 个会议登记！", Messages)
+        Assert.Equal("1", Sql("select czybm_zf from dj_hydjb where hybh = 'BH_1'"))
+        Assert.Equal(-3, Sql("select fszt from dj_dxtz"))
+        Assert.Equal(0L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'"))
+        Assert.Equal(Color.Red, l.DataGridView1.Rows(0).DefaultCellStyle.BackColor)
+        Click(l.PictureBox9)
+        Assert.Equal("会议登记清册", ExcelCell(1, 1))
+        Assert.Equal("会议编号", ExcelCell(2, 2))
+        Assert.Equal("BH_1", ExcelCell(3, 2))
+        Assert.Equal("防汛工作会议", ExcelCell(3, 6))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员导出会议登记情况表'"))
+    End Sub
+
+    <Fact>
+    Public Sub RegisterListSearchAndExport()
+        Staff()
+        Dim main As hydjmain = Login()
+        Registered(main, Today.AddHours(15), "张三")
+        Copy("BH_2", Today.AddHours(16))
+        Copy("BH_3", Today.AddHours(17))
+        Sql("update dj_hydjb set tzdw = '县财政局' where hybh = 'BH_2'; update dj_hydjb set zfrq = now() where hybh = 'BH_3'")
+        main.会议登记清册ToolStripMenuItem.PerformClick()
+        Pump()
+        Dim l As hydjlistmain = Forms.hydjlistmain
+        Dim shown = Function() l.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+        Assert.Equal({"BH_2", "BH_1"}, shown())
+        l.ComboBox2.SelectedItem = "通知单位"
+        l.TextBox1.Text = "财政"
+        Click(l.PictureBox2)
+        Assert.Equal({"BH_2"}, shown())
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Width"))
+        Click(l.PictureBox6)
+        Assert.Equal("会议登记清册", ExcelCell(1, 1))
+        Assert.Equal("通知单位", ExcelCell(2, 5))
+        Assert.Equal("县财政局", ExcelCell(3, 5))
+        Assert.Null(ExcelCell(4, 1))
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员导出会议登记情况表'"))
+        l.TextBox1.Text = "教育"
+        Click(l.PictureBox2)
+        Click(l.PictureBox6)
+        Assert.Contains("无查询结果，请确认。", Messages)
+    End Sub
+
+    ''' <summary>Drags a control by the given distance with the left button, as the mouse does.</summary>
+    Private Shared Sub Drag(ByVal c As Control, ByVal dx As Integer, ByVal dy As Integer)
+        Dim raise = Sub(name As String, x As Integer, y As Integer) c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        raise("OnMouseDown", 2, 2)
+        raise("OnMouseMove", 2 + dx, 2 + dy)
+        raise("OnMouseUp", 2 + dx, 2 + dy)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutWindowTemplatesOffsetsSavePreviewAndTestPrint()
+        Dim main As hydjmain = Login()
+        main.会议单格式设置ToolStripMenuItem.PerformClick()
+        Pump()
+        Dim p As hydjprntest1 = Forms.hydjprntest1
+        Assert.True(p.Visible)
+        Assert.Equal(New Point(CInt(155 * 3.93701), CInt(30 * 3.93701)), p.Label4.Location)
+        Assert.False(p.Label14.Visible)
+        p.RadioButton3.Checked = True
+        Pump()
+        Assert.True(p.Label14.Visible)
+        Assert.True(p.Label15.Visible)
+        Assert.Equal(CInt(174 * 3.93701), p.Label13.Top)
+        p.RadioButton2.Checked = True
+        Pump()
+        Assert.True(p.Label14.Visible)
+        Assert.False(p.Label15.Visible)
+        Assert.Equal(CInt(155 * 3.93701), p.Label10.Left)
+        Drag(p.Label4, 40, 120)
+        Assert.Equal(New Point(CInt(155 * 3.93701) + 40, CInt(30 * 3.93701) + 120), p.Label4.Location)
+        Click(p.Button1)
+        Assert.Contains("打印格式保存成功。", Messages)
+        Assert.Equal(2, Global.会议管理系统.My.MySettings.Default("hyddygs"))
+        Dim row As DataRow = Rows("select * from bm_dygs where czybm = 1").Rows(0)
+        Assert.Equal(2, row("dygsbm"))
+        Assert.Equal(CInt((CInt(155 * 3.93701) + 40) / 3.93701), row("c4x"))
+        Assert.Equal(CInt((CInt(30 * 3.93701) + 120) / 3.93701), row("c4y"))
+        Assert.Equal(30, Sql("select c4y from bm_dygs where dygsbm = 2 and czybm = 0"))
+        p.NumericUpDown1.UpButton()
+        p.NumericUpDown2.DownButton()
+        Pump()
+        Assert.Equal(New Point(CInt(CInt(row("c4x")) * 3.93701) + 1, CInt(CInt(row("c4y")) * 3.93701) - 1), p.Label4.Location)
+        p.NumericUpDown1.Value = 0
+        p.NumericUpDown2.Value = 0
+        Pump()
+        Dim page As Bitmap = Nothing
+        WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                             page = New Bitmap(PreviewPage(d))
+                                             d.Close()
+                                         End Sub)
+        Click(p.Button2)
+        Assert.NotNull(page)
+        Assert.True(Ink(page, CInt(row("c4x")), CInt(row("c4y"))))
+        Assert.False(Ink(page, 155, 30))
+        Dim pages As Integer = 0
+        AddHandler p.PrintDoc.PrintPage, Sub() pages += 1
+        Click(p.Button4)
+        Pump()
+        Assert.Equal(1, pages)
+    End Sub
+
+    <Fact>
+    Public Sub MeetingNumbersComeFromTheUnitCounterOrTheDepartmentsOwnRow()
+        Sql("update bm_dw set blz = 5 where bmid = -100")
+        Login()
+        Assert.Equal(1, Module1.hydqzbj)
+        Assert.Equal("BH_5", Module1.getcurhybh(1))
+        Assert.Equal("BH_6", Module1.getcurhybh(2))
+        Assert.Equal(7L, Sql("select blz from bm_dw where bmid = -100"))
+        Fresh()
+        Staff()
+        Sql("update bm_dw set hydqzbj = 0 where bmid = -100; insert into bm_dw (bmid, hydqz, blz) values (1, 'BGS_', 7)")
+        Dim main As hydjmain = Login("zs", "1")
+        Assert.Equal(0, Module1.hydqzbj)
+        Dim f As hydjnew = NewMeeting(main, Today.AddDays(1).AddHours(9))
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Equal("BGS_7", f.hybhLabel.Text)
+        Assert.Equal(8L, Sql("select blz from bm_dw where bmid = 1"))
+        Assert.Equal(1L, Sql("select blz from bm_dw where bmid = -100"))
+        ' A department without a row of its own gets the stand-by number and moves no counter.
+        Assert.Equal("LS_1", Module1.getcurhybh(2))
+    End Sub
+
+    <Fact>
+    Public Sub MeetingLifecycleTakesTheServerBranchInSqlServerMode()
+        SqlServerMode()
+        Staff("hyinfo")
+        Dim main As hydjmain = Login()
+        Dim hybh As String = Registered(main, Today.AddHours(23).AddMinutes(59), "张三")
+        Dim f As hydjnew = Open(hybh)
+        Assert.Equal("张三", f.cjrbox.Text)
+        f.hydzbox.Text = "五楼会议室"
+        Click(f.PictureBox8)
+        Pump()
+        Assert.Equal(2L, Sql("select count(*) from dj_task", "hyinfo"))
+        Assert.Equal(1L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'", "hyinfo"))
+        Click(f.PictureBox18)
+        Assert.Equal(1L, Sql("select count(*) from dj_dxtz where jsr = '张三' and dxnr like '%五楼会议室%'", "hyinfo"))
+        Click(f.PictureBox7)
+        Assert.Equal(0L, Sql("select count(*) from dj_task where zfrq = '9999-12-31'", "hyinfo"))
+        Assert.Equal("1", Sql("select czybm_zf from dj_hydjb", "hyinfo"))
+        Click(f.PictureBox17)
+        ' The server branch clears the voiding operator with '', the Access branch with null.
+        Assert.Equal("", Sql("select czybm_zf from dj_hydjb", "hyinfo"))
+        Click(Forms.hydjnew.PictureBox3)
+        Click(main.PictureBox11)
+        Pump()
+        Assert.Equal("1", Forms.hydjlist2.Label1.Text)
+        Click(main.PictureBox8)
+        Pump()
+        Assert.Equal(1, Forms.hydjlistmainxg.DataGridView1.Rows.Count)
+        Assert.Equal(0L, Sql("select count(*) from dj_hydjb"))
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("出错") OrElse m.Contains("Width"))
     End Sub
 End Class
