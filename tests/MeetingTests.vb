@@ -56,11 +56,16 @@ Public Class MeetingTests
     <Fact>
     Public Sub RegisterAMeetingGivesTheNextNumberAndRemindsTheParticipants()
         Staff()
+        Sql("insert into bm_qz (qzmc, gybj, qybj, czybm, qz) values ('防汛组', 1, 1, 1, '张三,王五')")
         Dim main As hydjmain = Login()
         Dim f As hydjnew = NewMeeting(main, Today.AddDays(2).AddHours(9))
         Assert.Equal("管理员", f.czyLabel.Text)
         Assert.Equal({"办公室", "张三", "李四", "财务科", "王五"}, f.ryxzdgv.Items.Cast(Of String).Select(Function(s) Trim(s)).ToArray())
-        Pick(f, "张三", "王五")
+        Click(f.PictureBox5)
+        f.CheckBox1.Checked = True
+        Assert.True(f.qzbox.Visible)
+        f.qzbox.SelectedItem = "防汛组"
+        Click(f.PictureBox10)
         Assert.Equal("张三,王五", f.cjrbox.Text)
         Click(f.PictureBox8)
         Pump()
