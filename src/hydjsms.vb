@@ -78,7 +78,7 @@ Public Class hydjsms
         ' In single-send mode the end time follows start plus one hour, so a start of 09:30 gives
         ' an end of 10:30.
         If dcfsRadio.Checked = True Then
-            zzsjbox.Text = DateAdd(DateInterval.Hour, 1, CDate(qssjbox.Text))
+            zzsjbox.Value = DateAdd(DateInterval.Hour, 1, CDate(qssjbox.Text))
         End If
     End Sub
     Private Sub dcfsRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dcfsRadio.CheckedChanged

@@ -143,4 +143,20 @@ Public Module Harness
         Pump()
         Return Global.会议管理系统.My.MyProject.Forms.hydjmain
     End Function
+
+    ''' <summary>Answers the dialog's next ShowDialog as a user does: types the file into its file name box and clicks 打开 (or 保存).</summary>
+    Public Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal file As String)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick,
+            Sub()
+                Dim form As Form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
+                If form Is Nothing OrElse form.IsDisposed Then t.Dispose()
+                If form Is Nothing OrElse Not form.Visible Then Return
+                t.Dispose()
+                CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
+                Click(CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button))
+            End Sub
+        t.Start()
+    End Sub
 End Module

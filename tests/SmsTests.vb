@@ -1,0 +1,140 @@
+Imports 会议管理系统
+
+''' <summary>SMS: 发送短信 (hydjsms), 批量导入发送 (dxdr), 余额查询 (chaxunyuee), 短信发送管理 (mangersms), 定时任务管理 (mangertask).</summary>
+Public Class SmsTests
+    Public Sub New()
+        Fresh()
+    End Sub
+
+    ' Two departments and three staff with mobile numbers, as 部门设置 and 人员设置 leave them.
+    Private Sub staff(Optional ByVal db As String = "sysdb")
+        Sql("insert into bm_bm (bmid, bmmc, bmdm, px, qybj) values (2, '财务科', 'CWK', 2, 1);" &
+            "insert into bm_czy (czybm, czy, bmid, sjhm, px, qybj) values (2, '张三', 1, '13800000001', 1, 1), " &
+            "(3, '李四', 1, '13800000002', 2, 1), (4, '王五', 2, '13800000003', 1, 1)", db)
+    End Sub
+
+    Private Function sms() As hydjsms
+        Return Global.会议管理系统.My.MyProject.Forms.hydjsms
+    End Function
+
+    ' Ticks the named people in the picker of hydjsms and confirms it.
+    Private Sub pick(ByVal f As hydjsms, ByVal ParamArray names() As String)
+        Click(f.Button1)
+        For i As Integer = 0 To f.ryxzdgv.Items.Count - 1
+            If names.Contains(Trim(f.ryxzdgv.Items(i).ToString)) Then f.ryxzdgv.SetItemChecked(i, True)
+        Next
+        Click(f.PictureBox10)
+    End Sub
+
+    <Fact>
+    Public Sub Job31SendNowToPeoplePickedByDepartment()
+        staff()
+        Sql("insert into bm_czy (czybm, czy, bmid, sjhm, px, qybj) select 10 + i, '科员' || i, 2, '139000000' || (10 + i), 2 + i, 1 from generate_series(1, 20) i")
+        Dim main As hydjmain = Login()
+        Click(main.PictureBox9)
+        Dim f As hydjsms = sms()
+        Assert.True(f.Visible)
+        Click(f.Button1)
+        f.bmbmbox.SelectedItem = "财务科"
+        Assert.Equal("财务科", Trim(f.ryxzdgv.Items(f.ryxzdgv.TopIndex).ToString))
+        Click(f.PictureBox9)
+        pick(f, "张三", "王五")
+        Assert.Equal("张三,王五", f.jsrbox.Text)
+        f.dxnrbox.Text = "明天上午九点开会"
+        Click(f.PictureBox2)
+        Assert.Contains("短信发送成功！", Messages)
+        Dim t As DataTable = Rows("select jsr, jsrsj, dxnr, fszt, xsbj, czybm from dj_dxtz order by jsrsj")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal({"张三", "13800000001", "明天上午九点开会", 0, 1, 1}, t.Rows(0).ItemArray)
+        Assert.Equal({"王五", "13800000003", "明天上午九点开会", 0, 1, 1}, t.Rows(1).ItemArray)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员发送短信给张三,王五'"))
+    End Sub
+
+    <Fact>
+    Public Sub Job31RepeatAtSetTimesToAGroupMasked()
+        staff()
+        Sql("insert into bm_qz (qzmc, gybj, qybj, czybm, qz) values ('值班组', 1, 1, 1, '李四,王五')")
+        Login()
+        Dim f As hydjsms = sms()
+        f.Show()
+        Pump()
+        Click(f.Button1)
+        f.CheckBox2.Checked = True
+        f.qzbox.SelectedItem = "值班组"
+        Click(f.PictureBox10)
+        Assert.Equal("李四,王五", f.jsrbox.Text)
+        f.dxnrbox.Text = "值班提醒"
+        f.ljfsCheckBox.Checked = False
+        Assert.True(f.Panel2.Visible)
+        f.xhfsRadio.Checked = True
+        Dim start As Date = Today.AddDays(1).AddHours(8)
+        f.qssjbox.Value = start
+        f.zzsjbox.Value = start.AddDays(30)
+        f.jgmsbox.Text = "周"
+        f.jgzbox.Text = "2"
+        f.CheckBox1.Checked = True
+        Click(f.PictureBox2)
+        Assert.Contains("短信发送成功！", Messages)
+        Dim t As DataTable = Rows("select rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj from dj_task order by rwdx_sj")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal({"李四", "13800000002", "值班提醒", start, start.AddDays(30), "w", 2, #12/31/9999#, 0}, t.Rows(0).ItemArray)
+        Assert.Equal("王五", t.Rows(1)("rwdx"))
+        Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
+    End Sub
+
+    <Fact>
+    Public Sub Job31ChecksBeforeSendingThenSendsOnce()
+        staff()
+        Login()
+        Dim f As hydjsms = sms()
+        f.Show()
+        Pump()
+        f.dxnrbox.Text = "会议改期"
+        Click(f.PictureBox2)
+        Assert.Contains("接收人和短信内容不能空，请设置！", Messages)
+        f.jsrbox.Text = "张三"
+        f.ljfsCheckBox.Checked = False
+        f.qssjbox.Value = Now.AddHours(-1)
+        Click(f.PictureBox2)
+        Assert.Contains("发送起始时间必需大于当前时间，请重新设置！", Messages)
+        f.xhfsRadio.Checked = True
+        f.qssjbox.Value = Today.AddDays(2)
+        f.zzsjbox.Value = Today.AddDays(1)
+        f.jgzbox.Text = "0"
+        Click(f.PictureBox2)
+        Assert.Contains("发送终止时间必需大于起始时间，请重新设置！", Messages)
+        Assert.Contains("循环发送模式间隔值应大于零，请重新设置！", Messages)
+        Assert.Equal(0L, Sql("select count(*) from dj_task"))
+        f.dcfsRadio.Checked = True
+        f.qssjbox.Value = Today.AddDays(1).AddHours(9).AddMinutes(30)
+        Assert.Equal(Today.AddDays(1).AddHours(10).AddMinutes(30), f.zzsjbox.Value)
+        Messages.Clear()
+        Click(f.PictureBox2)
+        Assert.Equal({"请确认是否发送？", "短信发送成功！"}, Messages)
+        Dim t As DataTable = Rows("select rwdx, qsrq, zzrq, jgfs, jgz, xsbj from dj_task")
+        Assert.Equal({"张三", Today.AddDays(1).AddHours(9).AddMinutes(30), Today.AddDays(1).AddHours(10).AddMinutes(30), "d", 1, 1}, t.Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub Job31SendInSqlServerMode()
+        staff("hyinfo")
+        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        Dim main As hydjmain = Login()
+        Assert.Equal("sql", Module1.sjklx)
+        Click(main.PictureBox9)
+        Dim f As hydjsms = sms()
+        f.jsrbox.Text = "李四"
+        f.dxnrbox.Text = "请回电"
+        Click(f.PictureBox2)
+        f.ljfsCheckBox.Checked = False
+        f.qssjbox.Value = Today.AddDays(1).AddHours(15)
+        Click(f.PictureBox2)
+        Assert.Equal(2, Messages.Where(Function(m) m = "短信发送成功！").Count)
+        Assert.Equal({"李四", "13800000002", "请回电", 0, 1}, Rows("select jsr, jsrsj, dxnr, fszt, xsbj from dj_dxtz", "hyinfo").Rows(0).ItemArray)
+        Assert.Equal({"李四", Today.AddDays(1).AddHours(15), #12/31/9999#}, Rows("select rwdx, qsrq, zfrq from dj_task", "hyinfo").Rows(0).ItemArray)
+        Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
+    End Sub
+End Class
