@@ -198,6 +198,7 @@ Partial Class dxdr
         '
         'DataGridView1
         '
+        Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToOrderColumns = True
         Me.DataGridView1.BackgroundColor = System.Drawing.Color.BlanchedAlmond
         Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.None
