@@ -1017,8 +1017,7 @@ Public Function getqzryxx(ByVal qzmc As String) As String
 End Function
 ''' <summary>
 ''' lx 1 finds the phone number by operator name. lx 2 finds the operator name by phone number,
-''' aliased as sjhm so one read serves both. The Access queries read bm_lxdw; the SQL Server queries
-''' read bm_czy.
+''' aliased as sjhm so one read serves both. Both dialects read bm_czy.
 ''' </summary>
 Public Function getczytel(ByVal czyhzmc As String, ByVal lx As Integer) As String
     Dim tcm As System.Data.OleDb.OleDbCommand
@@ -1028,11 +1027,11 @@ Public Function getczytel(ByVal czyhzmc As String, ByVal lx As Integer) As Strin
     tcm = New System.Data.OleDb.OleDbCommand()
     If lx = 1 Then
         If sjklx = "sql" Then tsql = "select isnull(sjhm,'') as sjhm from bm_czy  where czy=?"
-        If sjklx = "access" Then tsql = "select iif(isnull(sjhm),'',sjhm) as sjhm  from bm_lxdw  where czy=?"
+        If sjklx = "access" Then tsql = "select iif(isnull(sjhm),'',sjhm) as sjhm  from bm_czy  where czy=?"
     End If
     If lx = 2 Then
         If sjklx = "sql" Then tsql = "select isnull(czy,'') as sjhm from bm_czy  where sjhm=?"
-        If sjklx = "access" Then tsql = "select iif(isnull(czy),'',czy) as sjhm  from bm_lxdw  where sjhm=?"
+        If sjklx = "access" Then tsql = "select iif(isnull(czy),'',czy) as sjhm  from bm_czy  where sjhm=?"
     End If
 
     Try
