@@ -346,7 +346,7 @@ Public Class dxdr
                 DataGridView1.Columns(i).Name = DataGridView1.Rows(0).Cells(i).Value.ToString
                 DataGridView1.Columns(i).HeaderText = DataGridView1.Rows(0).Cells(i).Value.ToString
             Next
-            DataGridView1.Rows.RemoveAt(0)
+            CType(DataGridView1.DataSource, DataTable).Rows.RemoveAt(0)
         Catch ex As Exception
 
         End Try
