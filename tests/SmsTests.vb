@@ -137,4 +137,60 @@ Public Class SmsTests
         Assert.Equal({"李四", Today.AddDays(1).AddHours(15), #12/31/9999#}, Rows("select rwdx, qsrq, zfrq from dj_task", "hyinfo").Rows(0).ItemArray)
         Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
     End Sub
+    ' In Access mode a row's missing number is found by name and a missing name by number
+    ' (getczytel); a 10-digit number is skipped. The grid has no new-row line for the loop to reach.
+    <Fact>
+    Public Sub Job32ImportAnXlsxMoveTheHeaderUpAndSendNow()
+        staff()
+        Login().批量导入发送ToolStripMenuItem.PerformClick()
+        Dim f As dxdr = Global.会议管理系统.My.MyProject.Forms.dxdr
+        Pump()
+        Dim book As String = IO.Path.Combine(Folder, "dxdr.xlsx")
+        AnswerFileDialog(f.OpenFileDialog1, book)
+        Click(f.PictureBox1)
+        Assert.Equal(book, f.TextBox1.Text)
+        Assert.Equal({"无选择", "短信$"}, f.ComboBox1.Items.Cast(Of String).ToArray())
+        Assert.Equal("F1", f.DataGridView1.Columns(0).HeaderText)
+        Assert.Equal(5, f.DataGridView1.Rows.Count)
+        Click(f.PictureBox7)
+        Assert.Equal({"姓名", "手机号码", "短信内容"}, f.DataGridView1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
+        Assert.Equal("张三", f.DataGridView1.Rows(0).Cells(0).Value)
+        Assert.Equal("赵六", f.DataGridView1.Rows(3).Cells(0).Value)
+        Assert.Equal(4, f.DataGridView1.Rows.Count)
+        Click(f.PictureBox2)
+        Assert.Equal({"是否确认发送？", "短信发送成功。"}, Messages.Skip(Messages.Count - 2).ToArray())
+        Dim t As DataTable = Rows("select jsr, jsrsj, dxnr, fszt, xsbj from dj_dxtz order by id")
+        Assert.Equal({"张三 13800000001 下午三点开会 0 1", "李四 13800000002 请交报表 0 1", "王五 13800000003 明早出差 0 1"},
+                     t.Rows.Cast(Of DataRow).Select(Function(d) String.Join(" ", d.ItemArray)).ToArray())
+        Assert.Equal(Color.SkyBlue, f.DataGridView1.Rows(2).DefaultCellStyle.ForeColor)
+        Assert.NotEqual(Color.SkyBlue, f.DataGridView1.Rows(3).DefaultCellStyle.ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub Job32ImportAnXlsPickTheSheetAndSendAtATime()
+        staff()
+        Login()
+        Dim f As dxdr = Global.会议管理系统.My.MyProject.Forms.dxdr
+        f.Show()
+        Pump()
+        AnswerFileDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "dxdr.xls"))
+        Click(f.PictureBox1)
+        Assert.Equal({"部门", "人数"}, f.DataGridView1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
+        Click(f.PictureBox2)
+        Assert.Contains("请确认标题行有 姓名、手机号码、短信内容 三个字段！", Messages)
+        f.ComboBox1.SelectedItem = "定时$"
+        Assert.Equal("姓名", f.DataGridView1.Columns(0).HeaderText)
+        Assert.Equal(2, f.DataGridView1.Rows.Count)
+        f.RadioButton2.Checked = True
+        Assert.True(f.zzsjbox.Enabled)
+        Dim at As Date = Today.AddDays(1).AddHours(9).AddMinutes(30)
+        f.zzsjbox.Value = at
+        Click(f.PictureBox2)
+        Assert.Contains("短信发送成功。", Messages)
+        Dim t As DataTable = Rows("select rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj from dj_task order by rwid")
+        Assert.Equal(2, t.Rows.Count)
+        Assert.Equal({"张三", "13800000001", "周五交材料", at, at.AddHours(1), "d", 1, #12/31/9999#, 1}, t.Rows(0).ItemArray)
+        Assert.Equal("王五", t.Rows(1)("rwdx"))
+        Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
+    End Sub
 End Class
