@@ -18,7 +18,7 @@ Public Class chaxunyuee
         ' Polling only starts in the last ten seconds of the countdown.
         If waittime <= 10 Then
             tempstring = gettellye()
-            If tempstring <> "" Then
+            If tempstring <> "0" Then
                 Label1.Text = "查询成功，最新话费余额 " & Str(tempstring) & " 元。"
                 Timer1.Enabled = False
                 PictureBox1.Visible = True
