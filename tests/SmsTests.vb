@@ -193,4 +193,46 @@ Public Class SmsTests
         Assert.Equal("王五", t.Rows(1)("rwdx"))
         Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
     End Sub
+
+    ' The window's clock runs fast here: one tick of its second-by-second countdown every 10 ms.
+    Private Sub countdown(ByVal f As chaxunyuee)
+        f.Timer1.Interval = 10
+        Dim till As Date = Now.AddSeconds(10)
+        While f.Timer1.Enabled AndAlso Now < till
+            Pump(50)
+        End While
+    End Sub
+
+    <Fact>
+    Public Sub Job33StoredBalanceQuerySmsAndTheReply()
+        Sql("update dj_hfye set ye = 36.5")
+        Login().余额查询ToolStripMenuItem.PerformClick()
+        Dim f As chaxunyuee = Global.会议管理系统.My.MyProject.Forms.chaxunyuee
+        Pump()
+        Assert.Equal("当前余额为：36.5元，" & vbNewLine & "查询最新余额请发送查询短信。", f.Label1.Text)
+        Click(f.PictureBox1)
+        Assert.Equal({"10086", "10086", "101", 0}, Rows("select jsr, jsrsj, dxnr, fszt from dj_dxtz").Rows(0).ItemArray)
+        Assert.Equal("最新话费余额正在查询中，请稍等( 80秒)", f.Label1.Text)
+        Sql("insert into dj_sms (fsh, fsrq, dxnr) values ('10086', localtimestamp, '尊敬的客户，您本机当前可用余额12.50元，感谢使用。')")
+        countdown(f)
+        Assert.Equal("查询成功，最新话费余额  12.5 元。", f.Label1.Text)
+        Assert.Equal(12.5, Sql("select ye from dj_hfye"))
+        Click(f.PictureBox2)
+        Assert.Equal("移动10086短信返回最新话费余额  12.5 元。", f.Label1.Text)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员发送查询余额短信'"))
+    End Sub
+
+    <Fact>
+    Public Sub Job33NoReplyIsNoBalance()
+        Login()
+        Dim f As chaxunyuee = Global.会议管理系统.My.MyProject.Forms.chaxunyuee
+        f.Show()
+        Pump()
+        Sql("insert into dj_sms (fsh, fsrq, dxnr) values ('10086', localtimestamp - interval '1 day', '本机当前可用余额99.00元'), ('10010', localtimestamp, '可用余额5元')")
+        Click(f.PictureBox1)
+        countdown(f)
+        Assert.False(f.Timer1.Enabled)
+        Assert.Equal("最新话费余额正在查询中，请稍等( 0秒)", f.Label1.Text)
+        Assert.Equal(0.0, Sql("select ye from dj_hfye"))
+    End Sub
 End Class
