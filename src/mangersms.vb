@@ -227,7 +227,6 @@ Public Class mangersms
             DataGridView1.Columns(8).Width = 60 * DataGridView1.Width / 700
             ' Column 9 holds the raw fszt code. It stays hidden and drives the readable label
             ' written into column 8.
-            DataGridView1.Columns(9).Width = 0
             DataGridView1.Columns(9).Visible = False
             ' Grid row i-1 is read as table row i. This holds because the grid adds no new-row
             ' line and is refilled straight from dt.
