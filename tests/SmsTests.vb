@@ -235,4 +235,64 @@ Public Class SmsTests
         Assert.Equal("最新话费余额正在查询中，请稍等( 0秒)", f.Label1.Text)
         Assert.Equal(0.0, Sql("select ye from dj_hfye"))
     End Sub
+
+    ' Sends a message now from 发送短信, as the logged-in operator.
+    Private Sub sendnow(ByVal people As String, ByVal text As String)
+        Dim f As hydjsms = sms()
+        f.Show()
+        f.jsrbox.Text = people
+        f.dxnrbox.Text = text
+        Click(f.PictureBox2)
+        f.Close()
+    End Sub
+
+    Private Function column(ByVal grid As DataGridView, ByVal index As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(index).Value.ToString).ToArray()
+    End Function
+
+    Private Sub selectrow(ByVal grid As DataGridView, ByVal index As Integer)
+        grid.ClearSelection()
+        grid.Rows(index).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub Job34ListQueuedMessagesByDateAndKeywordVoidAndResend()
+        staff()
+        Dim main As hydjmain = Login()
+        sendnow("张三,李四", "下午开会")
+        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt, xsbj) values " &
+            "(0, '', 1, localtimestamp - interval '3 days', '王五', '13800000003', '旧通知', 0, 1), " &
+            "(0, '', 1, localtimestamp, '王五', '13800000003', '已发出', 1, 1), " &
+            "(0, '', 1, localtimestamp, '王五', '13800000003', '没发出去', -2, 1)")
+        main.短信发送管理ToolStripMenuItem.PerformClick()
+        Dim f As mangersms = Global.会议管理系统.My.MyProject.Forms.mangersms
+        Pump()
+        Dim g As DataGridView = f.DataGridView1
+        Assert.Equal({"下午开会", "下午开会", "没发出去"}, column(g, 7).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+        Assert.Equal({"发送失败", "未发送", "未发送"}, column(g, 8).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+        f.ComboBox2.SelectedItem = "接收人"
+        f.hybhbox.Text = "李四"
+        Click(f.PictureBox2)
+        Assert.Equal({"李四"}, column(g, 5))
+        f.ComboBox2.SelectedIndex = 0
+        f.hybhbox.Text = ""
+        f.DateTimePicker1.Value = Today.AddDays(-5)
+        Click(f.PictureBox2)
+        Assert.Equal(4, g.Rows.Count)
+        Assert.Equal("旧通知", g.Rows(3).Cells(7).Value)
+
+        Dim id As Integer = Sql("select id from dj_dxtz where jsr = '李四'")
+        selectrow(g, Array.IndexOf(column(g, 0), id.ToString))
+        Click(f.PictureBox8)
+        Assert.Contains("成功作废了  1 条短信！", Messages)
+        Assert.Equal(-3, Sql("select fszt from dj_dxtz where id = " & id))
+        Assert.DoesNotContain("李四", column(g, 5))
+
+        selectrow(g, Array.IndexOf(column(g, 7), "没发出去"))
+        Click(f.PictureBox9)
+        Assert.Contains("成功重置了  1 条短信！", Messages)
+        Assert.Equal(0, Sql("select fszt from dj_dxtz where dxnr = '没发出去'"))
+        Assert.Equal("未发送", g.Rows(Array.IndexOf(column(g, 7), "没发出去")).Cells(8).Value)
+        Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员作废了  1 条短信'"))
+    End Sub
 End Class
