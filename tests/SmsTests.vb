@@ -13,6 +13,14 @@ Public Class SmsTests
             "(3, '李四', 1, '13800000002', 2, 1), (4, '王五', 2, '13800000003', 1, 1)", db)
     End Sub
 
+    ' sms.ini as 参数设置 writes it for the local server in SQL Server mode (catalog hyinfo).
+    Private Sub sqlserver()
+        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+    End Sub
+
     Private Function sms() As hydjsms
         Return Global.会议管理系统.My.MyProject.Forms.hydjsms
     End Function
@@ -118,10 +126,7 @@ Public Class SmsTests
     <Fact>
     Public Sub Job31SendInSqlServerMode()
         staff("hyinfo")
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        sqlserver()
         Dim main As hydjmain = Login()
         Assert.Equal("sql", Module1.sjklx)
         Click(main.PictureBox9)
@@ -294,5 +299,86 @@ Public Class SmsTests
         Assert.Equal(0, Sql("select fszt from dj_dxtz where dxnr = '没发出去'"))
         Assert.Equal("未发送", g.Rows(Array.IndexOf(column(g, 7), "没发出去")).Cells(8).Value)
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员作废了  1 条短信'"))
+    End Sub
+
+    <Fact>
+    Public Sub Job35ListLiveTasksVoidThemOrSendThemNow()
+        staff()
+        Dim main As hydjmain = Login()
+        Dim f As hydjsms = sms()
+        f.Show()
+        f.jsrbox.Text = "张三,李四"
+        f.dxnrbox.Text = "每周例会"
+        f.ljfsCheckBox.Checked = False
+        f.xhfsRadio.Checked = True
+        f.qssjbox.Value = Today.AddDays(1).AddHours(9)
+        f.zzsjbox.Value = Today.AddDays(60)
+        f.jgmsbox.Text = "周"
+        Click(f.PictureBox2)
+        f.Close()
+        Sql("insert into dj_task (czrq, czybm, hybh, rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj) values " &
+            "(localtimestamp, 1, '', '王五', '13800000003', '已过期', localtimestamp - interval '2 days', localtimestamp - interval '1 day', 'd', 1, '9999-12-31', 1), " &
+            "(localtimestamp, 1, '', '王五', '13800000003', '已作废', localtimestamp, localtimestamp + interval '1 day', 'd', 1, localtimestamp - interval '1 hour', 1)")
+        main.定时任务管理ToolStripMenuItem.PerformClick()
+        Dim m As mangertask = Global.会议管理系统.My.MyProject.Forms.mangertask
+        Pump()
+        Dim g As DataGridView = m.DataGridView2
+        Assert.Equal({"张三", "李四"}, column(g, 4).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+        Assert.Equal({"周", "周"}, column(g, 9))
+        m.ComboBox2.SelectedItem = "任务对象"
+        m.hybhbox.Text = "李四"
+        Click(m.PictureBox2)
+        Assert.Equal({"李四"}, column(g, 4))
+        m.ComboBox2.SelectedIndex = 0
+        m.hybhbox.Text = ""
+        m.CheckBox1.Checked = True
+        Click(m.PictureBox2)
+        Assert.Equal({"已过期", "每周例会", "每周例会"}, column(g, 6).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+
+        Dim rwid As Integer = Sql("select rwid from dj_task where rwdx = '张三'")
+        selectrow(g, Array.IndexOf(column(g, 4), "张三"))
+        Click(m.PictureBox9)
+        Assert.Contains("成功发送了  1 条任务短信！", Messages)
+        Assert.Equal({rwid, "张三", "13800000001", "每周例会", 0, 1}, Rows("select rwid, jsr, jsrsj, dxnr, fszt, xsbj from dj_dxtz").Rows(0).ItemArray)
+        Assert.Contains("张三", column(g, 4))
+
+        selectrow(g, Array.IndexOf(column(g, 4), "李四"))
+        Click(m.PictureBox8)
+        Assert.Contains("成功作废了  1 条未结束任务！", Messages)
+        Assert.Equal({True, 1}, Rows("select zfrq <= localtimestamp, czybm_zfr from dj_task where rwdx = '李四'").Rows(0).ItemArray)
+        Assert.DoesNotContain("李四", column(g, 4))
+    End Sub
+
+    ' Another operator's message or task is masked unless he left it unmasked; one's own never is.
+    <Theory>
+    <InlineData("access")>
+    <InlineData("sql")>
+    Public Sub Job34And35OtherOperatorsMaskedMessagesAndTasks(ByVal type As String)
+        Dim db As String = If(type = "sql", "hyinfo", "sysdb")
+        staff(db)
+        If type = "sql" Then sqlserver()
+        Dim main As hydjmain = Login()
+        Assert.Equal(type, Module1.sjklx)
+        Dim f As hydjsms = sms()
+        f.Show()
+        f.jsrbox.Text = "王五"
+        f.dxnrbox.Text = "我的私信"
+        f.CheckBox1.Checked = True
+        Click(f.PictureBox2)
+        f.ljfsCheckBox.Checked = False
+        f.qssjbox.Value = Today.AddDays(1).AddHours(9)
+        Click(f.PictureBox2)
+        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt, xsbj) values " &
+            "(0, '', 2, localtimestamp, '王五', '13800000003', '张三的私信', 0, 0), (0, '', 2, localtimestamp, '王五', '13800000003', '张三的通知', 0, 1);" &
+            "insert into dj_task (czrq, czybm, hybh, rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj) values " &
+            "(localtimestamp, 2, '', '王五', '13800000003', '张三的私信', localtimestamp, localtimestamp + interval '1 day', 'd', 1, '9999-12-31', 0), " &
+            "(localtimestamp, 2, '', '王五', '13800000003', '张三的通知', localtimestamp, localtimestamp + interval '1 day', 'd', 1, '9999-12-31', 1)", db)
+        Dim shown As String() = {"***内容已屏蔽***", "张三的通知", "我的私信"}
+        main.短信发送管理ToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal(shown, column(Global.会议管理系统.My.MyProject.Forms.mangersms.DataGridView1, 7).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
+        main.定时任务管理ToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.Equal(shown, column(Global.会议管理系统.My.MyProject.Forms.mangertask.DataGridView2, 6).OrderBy(Function(x) x, StringComparer.Ordinal).ToArray())
     End Sub
 End Class
