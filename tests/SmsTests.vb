@@ -142,6 +142,7 @@ Public Class SmsTests
         Assert.Equal({"李四", Today.AddDays(1).AddHours(15), #12/31/9999#}, Rows("select rwdx, qsrq, zfrq from dj_task", "hyinfo").Rows(0).ItemArray)
         Assert.Equal(0L, Sql("select count(*) from dj_dxtz"))
     End Sub
+
     ' In Access mode a row's missing number is found by name and a missing name by number
     ' (getczytel); a 10-digit number is skipped. The grid has no new-row line for the loop to reach.
     <Fact>
@@ -359,20 +360,10 @@ Public Class SmsTests
         If type = "sql" Then sqlserver()
         Dim main As hydjmain = Login()
         Assert.Equal(type, Module1.sjklx)
-        Dim f As hydjsms = sms()
-        f.Show()
-        f.jsrbox.Text = "王五"
-        f.dxnrbox.Text = "我的私信"
-        f.CheckBox1.Checked = True
-        Click(f.PictureBox2)
-        f.ljfsCheckBox.Checked = False
-        f.qssjbox.Value = Today.AddDays(1).AddHours(9)
-        Click(f.PictureBox2)
-        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt, xsbj) values " &
-            "(0, '', 2, localtimestamp, '王五', '13800000003', '张三的私信', 0, 0), (0, '', 2, localtimestamp, '王五', '13800000003', '张三的通知', 0, 1);" &
-            "insert into dj_task (czrq, czybm, hybh, rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj) values " &
-            "(localtimestamp, 2, '', '王五', '13800000003', '张三的私信', localtimestamp, localtimestamp + interval '1 day', 'd', 1, '9999-12-31', 0), " &
-            "(localtimestamp, 2, '', '王五', '13800000003', '张三的通知', localtimestamp, localtimestamp + interval '1 day', 'd', 1, '9999-12-31', 1)", db)
+        Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt, xsbj) select 0, '', czybm, localtimestamp, '王五', '13800000003', nr, 0, xsbj " &
+            "from (values (1, '我的私信', 0), (2, '张三的私信', 0), (2, '张三的通知', 1)) v (czybm, nr, xsbj);" &
+            "insert into dj_task (czrq, czybm, hybh, rwdx, rwdx_sj, rwmc, qsrq, zzrq, jgfs, jgz, zfrq, xsbj) select localtimestamp, czybm, '', '王五', '13800000003', dxnr, " &
+            "localtimestamp, localtimestamp + interval '1 day', 'd', 1, '9999-12-31', xsbj from dj_dxtz", db)
         Dim shown As String() = {"***内容已屏蔽***", "张三的通知", "我的私信"}
         main.短信发送管理ToolStripMenuItem.PerformClick()
         Pump()
