@@ -712,7 +712,7 @@ Public Class hydjnew
                 ' unset, and DrawImage falls into the catch.
                 If My.Settings.Item("hyddygs") = 1 Then
                     Try
-                        myimage = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\mba.jpg") '优先使用程序目录中的模板图片
+                        myimage = System.Drawing.Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "mba.jpg")) '优先使用程序目录中的模板图片
                     Catch ex As Exception
                         myimage = My.Resources.mba
                     End Try
@@ -720,7 +720,7 @@ Public Class hydjnew
                 End If
                 If My.Settings.Item("hyddygs") = 2 Then
                     Try
-                        myimage = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\mbb.jpg")  '优先使用程序目录中的模板图片
+                        myimage = System.Drawing.Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "mbb.jpg"))  '优先使用程序目录中的模板图片
                     Catch ex As Exception
                         myimage = My.Resources.mbb
                     End Try
@@ -728,7 +728,7 @@ Public Class hydjnew
                 End If
                 If My.Settings.Item("hyddygs") = 3 Then
                     Try
-                        myimage = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\mbc.jpg")  '优先使用程序目录中的模板图片
+                        myimage = System.Drawing.Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "mbc.jpg"))  '优先使用程序目录中的模板图片
                     Catch ex As Exception
                         myimage = My.Resources.mbc
                     End Try

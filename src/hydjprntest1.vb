@@ -134,7 +134,7 @@ Public Class hydjprntest1
                     Try
                         ' A file in the startup folder takes precedence. If it is missing or
                         ' unreadable, the embedded resource is used.
-                        backImage = Image.FromFile(Application.StartupPath & "\mba.jpg")
+                        backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mba.jpg"))
 
                     Catch ex As Exception
                         backImage = My.Resources.mba
@@ -151,7 +151,7 @@ Public Class hydjprntest1
                 End If
                 If mb = 2 Then
                     Try
-                        backImage = Image.FromFile(Application.StartupPath & "\mbb.jpg")
+                        backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mbb.jpg"))
 
                     Catch ex As Exception
                         backImage = My.Resources.mbb
@@ -162,7 +162,7 @@ Public Class hydjprntest1
                 End If
                 If mb = 3 Then
                     Try
-                        backImage = Image.FromFile(Application.StartupPath & "\mbc.jpg")
+                        backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mbc.jpg"))
 
                     Catch ex As Exception
                         backImage = My.Resources.mbc
@@ -244,7 +244,7 @@ Public Class hydjprntest1
             mya = oleDbCommand1.ExecuteReader
             If mb = 1 Then
                 Try
-                    backImage = Image.FromFile(Application.StartupPath & "\mba.jpg")
+                    backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mba.jpg"))
 
                 Catch ex As Exception
                     backImage = My.Resources.mba
@@ -257,7 +257,7 @@ Public Class hydjprntest1
             End If
             If mb = 2 Then
                 Try
-                    backImage = Image.FromFile(Application.StartupPath & "\mbb.jpg")
+                    backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mbb.jpg"))
 
                 Catch ex As Exception
                     backImage = My.Resources.mbb
@@ -268,7 +268,7 @@ Public Class hydjprntest1
             End If
             If mb = 3 Then
                 Try
-                    backImage = Image.FromFile(Application.StartupPath & "\mbc.jpg")
+                    backImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "mbc.jpg"))
 
                 Catch ex As Exception
                     backImage = My.Resources.mbc

@@ -174,9 +174,9 @@ Public Class userset
                 bmbmbox.SelectedIndex = bmbmbox.FindString(DataGridView1.CurrentRow.Cells(9).Value.ToString & "-" & DataGridView1.CurrentRow.Cells(2).Value.ToString)
                 rybmbox.Text = DataGridView1.CurrentRow.Cells(3).Value.ToString
                 xbbox.SelectedIndex = xbbox.FindString(Trim(DataGridView1.CurrentRow.Cells(4).Value.ToString))
-                ' A date the picker cannot parse throws here, so title, phone and the active flag
-                ' are not filled.
-                csrqdtp.Text = DataGridView1.CurrentRow.Cells(5).Value.ToString
+                ' A missing birth date throws here, so title, phone and the active flag are not
+                ' filled.
+                csrqdtp.Value = DataGridView1.CurrentRow.Cells(5).Value
                 zwbox.SelectedIndex = zwbox.FindString(Trim(DataGridView1.CurrentRow.Cells(6).Value.ToString))
                 sjhmbox.Text = DataGridView1.CurrentRow.Cells(7).Value.ToString
                 If DataGridView1.CurrentRow.Cells(8).Value.ToString = "1" Then

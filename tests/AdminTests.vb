@@ -194,6 +194,7 @@ Public Class AdminTests
                      {r(0), r(1), r(2), CDate(r(3)).ToString("yyyy-MM-dd"), r(4), r(5), r(6), r(7)}.Select(Function(o) o.ToString).ToArray())
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员增加人员登记张三'"))
 
+        f.sjhmbox.Text = ""
         ClickCell(f.DataGridView1, rowof(f.DataGridView1, 1, "张三"))
         Assert.Equal("13800000001", f.sjhmbox.Text)
         f.sjhmbox.Text = "13900000009"
@@ -307,7 +308,7 @@ Public Class AdminTests
         Dim f As bmryxxdr = Global.会议管理系统.My.MyProject.Forms.bmryxxdr
         Pump()
         Dim book As String = IO.Path.Combine(Folder, "bmryxxdr.xls")
-        AnswerFileDialog(f.OpenFileDialog1, book)
+        AnswerDialog(f.OpenFileDialog1, book)
         Click(f.PictureBox1)
         Assert.Equal(book, f.TextBox1.Text)
         Assert.Equal(3, f.DataGridView1.Rows.Count)
@@ -318,7 +319,7 @@ Public Class AdminTests
 
         Click(f.RadioButton2)
         Assert.True(f.RadioButton2.Checked)
-        AnswerFileDialog(f.OpenFileDialog1, book)
+        AnswerDialog(f.OpenFileDialog1, book)
         Click(f.PictureBox1)
         Assert.Equal(2, f.DataGridView1.Rows.Count)
         Click(f.PictureBox2)
@@ -335,26 +336,11 @@ Public Class AdminTests
         Login().ToolStripMenuItem7.PerformClick()
         Dim f As bmryxxdr = Global.会议管理系统.My.MyProject.Forms.bmryxxdr
         Pump()
-        AnswerFileDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "bmryxxdr.xlsx"))
+        AnswerDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "bmryxxdr.xlsx"))
         Click(f.PictureBox1)
         Assert.Equal("F1", f.DataGridView1.Columns(0).HeaderText)
         Click(f.PictureBox2)
         Assert.Contains("部门信息导入成功。", Messages)
         Assert.Equal("1 办公室 7,2 综合科 2", Sql("select string_agg(bmid || ' ' || bmmc || ' ' || px, ',' order by bmid) from bm_bm"))
-    End Sub
-
-    ' Until the shared file-dialog helper lands in Harness.vb: types the file name into the
-    ' dialog that the next ShowDialog opens and presses its Open button.
-    Private Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal file As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-                               Dim form As Form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
-                               If form Is Nothing OrElse Not form.Visible Then Return
-                               t.Stop()
-                               CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
-                               CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                           End Sub
-        t.Start()
     End Sub
 End Class

@@ -123,7 +123,8 @@ Public Module Harness
         Loop While Now < till
     End Sub
 
-    Private Sub raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
+    ''' <summary>Raises one of the On… methods of a control or component, as the user's action does.</summary>
+    Public Sub raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
         c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
         Application.DoEvents()
     End Sub
@@ -191,18 +192,22 @@ Public Module Harness
         raise(c, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5 + dx, 5 + dy, 0))
     End Sub
 
-    ''' <summary>Answers the dialog's next ShowDialog as a user does: types the file into its file name box and clicks 打开 (or 保存).</summary>
-    Public Sub AnswerFileDialog(ByVal dialog As FileDialog, ByVal file As String)
+    ''' <summary>Answers the dialog's next ShowDialog as a user does: the path into its file name box (or the folder picked), then its OK button.</summary>
+    Public Sub AnswerDialog(ByVal dialog As CommonDialog, ByVal path As String)
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick,
             Sub()
                 Dim form As Form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
-                If form Is Nothing OrElse form.IsDisposed Then t.Dispose()
                 If form Is Nothing OrElse Not form.Visible Then Return
                 t.Dispose()
-                CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
-                Click(CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button))
+                If TypeOf dialog Is FolderBrowserDialog Then
+                    CType(dialog, FolderBrowserDialog).SelectedPath = path
+                    Click(CType(GetType(FolderBrowserDialog).GetField("okButton", flags).GetValue(dialog), Button))
+                Else
+                    CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
+                    Click(CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button))
+                End If
             End Sub
         t.Start()
     End Sub

@@ -16,31 +16,6 @@ Public Class MainTests
         Return Module1.GetINI("基本配置", key, "", If(file, Path.Combine(Folder, "sms.ini")))
     End Function
 
-    ' Raises one of the On… methods of a control or component, as the user's action does.
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-        Application.DoEvents()
-    End Sub
-
-    ' Answers the next showing of a file or folder dialog with the given path and its OK button.
-    Private Shared Sub AnswerDialog(ByVal dialog As CommonDialog, ByVal path As String)
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim form As Form = CType(GetType(CommonDialog).GetField("form", flags).GetValue(dialog), Form)
-                               If form Is Nothing OrElse Not form.Visible Then Return
-                               t.Stop()
-                               If TypeOf dialog Is FolderBrowserDialog Then
-                                   CType(dialog, FolderBrowserDialog).SelectedPath = path
-                                   CType(GetType(FolderBrowserDialog).GetField("okButton", flags).GetValue(dialog), Button).PerformClick()
-                               Else
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
-                                   CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
-
     ' An operator in 办公室 whose role 2 holds only the given modules (xt_mk.mkxh).
     Private Shared Sub AddOperator(ByVal ParamArray modules() As Integer)
         Sql("insert into xt_role (rid, rname, qybj) values (2, '查询员', 1)")

@@ -152,7 +152,7 @@ Public Class SmsTests
         Dim f As dxdr = Global.会议管理系统.My.MyProject.Forms.dxdr
         Pump()
         Dim book As String = IO.Path.Combine(Folder, "dxdr.xlsx")
-        AnswerFileDialog(f.OpenFileDialog1, book)
+        AnswerDialog(f.OpenFileDialog1, book)
         Click(f.PictureBox1)
         Assert.Equal(book, f.TextBox1.Text)
         Assert.Equal({"无选择", "短信$"}, f.ComboBox1.Items.Cast(Of String).ToArray())
@@ -179,7 +179,7 @@ Public Class SmsTests
         Dim f As dxdr = Global.会议管理系统.My.MyProject.Forms.dxdr
         f.Show()
         Pump()
-        AnswerFileDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "dxdr.xls"))
+        AnswerDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "dxdr.xls"))
         Click(f.PictureBox1)
         Assert.Equal({"部门", "人数"}, f.DataGridView1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
         Click(f.PictureBox2)
