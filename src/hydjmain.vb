@@ -21,10 +21,10 @@ Public Class hydjmain
             Panel2.Top = Panel1.Height + Panel3.Height
             Me.Height = Panel1.Height + Panel2.Height + Panel3.Height
             My.MySettings.Default("showmenubj") = True
-            ' 24 is the menu strip height. hydjlist moves only when it is docked and sits below
-            ' this window, so it keeps touching the bottom edge. hydjlist2 is not moved here.
+            ' hydjlist moves by the menu's height only when it is docked and sits below this
+            ' window, so it keeps touching the bottom edge. hydjlist2 is not moved here.
             If hydjlist.Visible And dragwithhydjlist And hydjlist.Top > Me.Top Then
-                hydjlist.Top = hydjlist.Top + 24
+                hydjlist.Top = hydjlist.Top + Panel1.Height
             End If
         Else
             Panel1.Visible = False
@@ -32,7 +32,7 @@ Public Class hydjmain
             Me.Height = Panel2.Height + Panel3.Height
             My.MySettings.Default("showmenubj") = False
             If hydjlist.Visible And dragwithhydjlist And hydjlist.Top > Me.Top Then
-                hydjlist.Top = hydjlist.Top - 24
+                hydjlist.Top = hydjlist.Top - Panel1.Height
             End If
         End If
     End Sub

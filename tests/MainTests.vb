@@ -70,9 +70,11 @@ Public Class MainTests
     Public Sub FoldingTheMenuShrinksTheWindowAndIsKeptForTheNextStart()
         Dim main As hydjmain = Login()
         Dim full As Integer = main.Height
+        Click(main.PictureBox10)
         Click(main.PictureBox4)
         Assert.False(main.Panel1.Visible)
         Assert.Equal(full - main.Panel1.Height, main.Height)
+        Assert.Equal(main.Top + main.Height, Global.会议管理系统.My.MyProject.Forms.hydjlist.Top)
         Assert.Equal(main.Panel3.Height, main.Panel2.Top)
         Assert.False(CBool(Setting("showmenubj")))
         main.Close()
