@@ -157,10 +157,7 @@ Public Class AdminTests
     ' roleset and qunzuset list their flags with CASE on SQL Server and with iif on Access.
     <Fact>
     Public Sub InSqlServerModeRolesAndGroupsShowTheirFlags()
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        SqlServerMode()
         Sql("insert into bm_qz (qzmc, gybj, qybj, czybm, qz) values ('值班组', 1, 0, 1, '办公室')", "hyinfo")
         Dim main As hydjmain = Login()
         Assert.Equal("sql", Module1.sjklx)

@@ -211,4 +211,13 @@ Public Module Harness
             End Sub
         t.Start()
     End Sub
+
+    ''' <summary>Points sms.ini at the local server in SQL Server mode, as 参数设置 writes it.</summary>
+    Public Sub SqlServerMode()
+        Dim ini As String = Folder & "\sms.ini"
+        Module1.WriteINI("基本配置", "数据库类型", "sql", ini)
+        Module1.WriteINI("基本配置", "SQL地址", "localhost", ini)
+        Module1.WriteINI("基本配置", "SQL用户", "hy", ini)
+        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), ini)
+    End Sub
 End Module

@@ -65,10 +65,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub SqlServerModeLogsInToHyinfo()
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        SqlServerMode()
         Dim main As hydjmain = Login()
         Assert.True(main.Visible)
         Assert.Empty(Messages)

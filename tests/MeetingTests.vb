@@ -362,15 +362,6 @@ Friend Module MeetingSteps
         Click(f.PictureBox10)
     End Sub
 
-    ''' <summary>Points sms.ini at the local server in SQL Server mode, as 参数设置 writes it.</summary>
-    Friend Sub SqlServerMode()
-        Dim ini As String = Folder & "\sms.ini"
-        Module1.WriteINI("基本配置", "数据库类型", "sql", ini)
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", ini)
-        Module1.WriteINI("基本配置", "SQL用户", "hy", ini)
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), ini)
-    End Sub
-
     ''' <summary>Registers a meeting through the program and closes the window; returns its number.</summary>
     Friend Function Registered(ByVal main As hydjmain, ByVal hysj As Date, ByVal ParamArray names() As String) As String
         Dim f As hydjnew = NewMeeting(main, hysj)

@@ -13,14 +13,6 @@ Public Class SmsTests
             "(3, '李四', 1, '13800000002', 2, 1), (4, '王五', 2, '13800000003', 1, 1)", db)
     End Sub
 
-    ' sms.ini as 参数设置 writes it for the local server in SQL Server mode (catalog hyinfo).
-    Private Sub sqlserver()
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
-    End Sub
-
     Private Function sms() As hydjsms
         Return Global.会议管理系统.My.MyProject.Forms.hydjsms
     End Function
@@ -126,7 +118,7 @@ Public Class SmsTests
     <Fact>
     Public Sub Job31SendInSqlServerMode()
         staff("hyinfo")
-        sqlserver()
+        SqlServerMode()
         Dim main As hydjmain = Login()
         Assert.Equal("sql", Module1.sjklx)
         Click(main.PictureBox9)
@@ -357,7 +349,7 @@ Public Class SmsTests
     Public Sub Job34And35OtherOperatorsMaskedMessagesAndTasks(ByVal type As String)
         Dim db As String = If(type = "sql", "hyinfo", "sysdb")
         staff(db)
-        If type = "sql" Then sqlserver()
+        If type = "sql" Then SqlServerMode()
         Dim main As hydjmain = Login()
         Assert.Equal(type, Module1.sjklx)
         Sql("insert into dj_dxtz (rwid, hybh, czybm, czrq, jsr, jsrsj, dxnr, fszt, xsbj) select 0, '', czybm, localtimestamp, '王五', '13800000003', nr, 0, xsbj " &

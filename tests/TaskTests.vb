@@ -312,10 +312,7 @@ Public Class TaskTests
 
     <Fact>
     Public Sub SqlServerModeSavesVoidsRestoresAndFinishesATask()
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", "localhost", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        SqlServerMode()
         Sql("insert into bm_czy (czybm, czy, czydlm, pwd, rid, bmid, sjhm, px, qybj) values (2, '张三', 'zs', '1', 1, 1, '13900000001', 1, 1)", "hyinfo")
         Login()
         Assert.Equal("sql", Module1.sjklx)

@@ -230,10 +230,7 @@ Public Class WindowsTests
     End Sub
     <Fact>
     Public Sub InSqlServerModeTodaysRegistrationsAndTheLogReadTheServer()
-        Module1.WriteINI("基本配置", "数据库类型", "sql", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL地址", If(Environment.GetEnvironmentVariable("PGHOST"), "localhost"), Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL用户", "hy", Folder & "\sms.ini")
-        Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), Folder & "\sms.ini")
+        SqlServerMode()
         Sql("insert into dj_hydjb (hybh, czybm, czrq, hymc, hysj, pssj, cjr, zfrq) values ('BH_3', 1, now(), '服务器上的会议', now(), now(), '', '9999-12-31')", "hyinfo")
         Dim main As hydjmain = Login()
         Assert.Equal("sql", Module1.sjklx)
