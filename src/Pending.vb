@@ -34,18 +34,3 @@ End Class
 Public Class shiwudanprn1
     Inherits System.Windows.Forms.Form
 End Class
-
-Public Class dxxs
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Label3 As New Label
-    Friend WithEvents TextBox1 As New TextBox
-End Class
-
-Public Class dxxscxbb
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Label3 As New Label
-    Friend WithEvents TextBox1 As New TextBox
-End Class
-
