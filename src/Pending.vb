@@ -15,10 +15,6 @@ Public Class AboutBox1
     Inherits System.Windows.Forms.Form
 End Class
 
-Public Class hydjsmsbirthday
-    Inherits System.Windows.Forms.Form
-End Class
-
 Public Class shiwudanprn1
     Inherits System.Windows.Forms.Form
 End Class
