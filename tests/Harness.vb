@@ -143,4 +143,10 @@ Public Module Harness
         Pump()
         Return Global.会议管理系统.My.MyProject.Forms.hydjmain
     End Function
+
+    ''' <summary>Makes a cell of the grid current and raises MouseDoubleClick, as a double-click on the cell does.</summary>
+    Public Sub DoubleClickCell(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal column As Integer = 1)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        raise(grid, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+    End Sub
 End Module
