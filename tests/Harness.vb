@@ -220,4 +220,10 @@ Public Module Harness
         Module1.WriteINI("基本配置", "SQL用户", "hy", ini)
         Module1.WriteINI("基本配置", "SQL密码", Module1.ascg("hy"), ini)
     End Sub
+
+    ''' <summary>Makes a cell of the grid current and raises MouseDoubleClick, as a double-click on the cell does.</summary>
+    Public Sub DoubleClickCell(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal column As Integer = 1)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        raise(grid, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+    End Sub
 End Module
