@@ -91,7 +91,8 @@ Public Class bmset
             conntosql()
             cmd.Connection = oleDbConnection1
             Dim dr As OleDb.OleDbDataReader
-            cmd.CommandText = "select * from bm_bm where bmid=" & j
+            cmd.CommandText = "select * from bm_bm where bmid=?"
+            cmd.Parameters.AddWithValue("@bmid", j)
             dr = cmd.ExecuteReader
             If Not dr.HasRows Then  '新增
                 Dim mm As MsgBoxResult = MsgBox("是否新增 " & bmbmbox.Text & "、" & sname & " 部门？", _
@@ -101,9 +102,12 @@ Public Class bmset
                     Return
                 End If
                 cmd1.Connection = oleDbConnection1
-                cmd1.CommandText = "insert into bm_bm(bmid,bmmc,bmdm,px,qybj) values(" & j & ",?,?," & k & "," & i & ")"
+                cmd1.CommandText = "insert into bm_bm(bmid,bmmc,bmdm,px,qybj) values(?,?,?,?,?)"
+                cmd1.Parameters.AddWithValue("@bmid", j)
                 cmd1.Parameters.AddWithValue("@bmmc", sname)
                 cmd1.Parameters.AddWithValue("@bmdm", Trim(bmdmbox.Text))
+                cmd1.Parameters.AddWithValue("@px", k)
+                cmd1.Parameters.AddWithValue("@qybj", i)
                 cmd1.ExecuteNonQuery()
             Else '修改原记录
                 Dim mm As MsgBoxResult = MsgBox("是否修改原登记的" & bmbmbox.Text & "、" & getbmxx(j, 3) & " 部门？", _
@@ -113,10 +117,12 @@ Public Class bmset
                     Return
                 End If
                 cmd1.Connection = oleDbConnection1
-                cmd1.CommandText = "update bm_bm set bmmc=?,bmdm=?,px=" & k & ",qybj=" & i & _
-                    "  where bmid=" & j
+                cmd1.CommandText = "update bm_bm set bmmc=?,bmdm=?,px=?,qybj=? where bmid=?"
                 cmd1.Parameters.AddWithValue("@bmmc", sname)
                 cmd1.Parameters.AddWithValue("@bmdm", Trim(bmdmbox.Text))
+                cmd1.Parameters.AddWithValue("@px", k)
+                cmd1.Parameters.AddWithValue("@qybj", i)
+                cmd1.Parameters.AddWithValue("@bmid", j)
                 cmd1.ExecuteNonQuery()
 
             End If
@@ -164,7 +170,8 @@ Public Class bmset
             lb = CInt(Trim(bmbmbox.Text))
             conntosql()
             cmd.Connection = oleDbConnection1
-            cmd.CommandText = "delete from bm_bm where bmid=" & lb
+            cmd.CommandText = "delete from bm_bm where bmid=?"
+            cmd.Parameters.AddWithValue("@bmid", lb)
             cmd.ExecuteNonQuery()
             MsgBox("删除成功！", MsgBoxStyle.Information, "操作提示")
             writetolog(czy_qj + "删除部门登记" + bmbmbox.Text + bmmcbox.Text)
