@@ -114,6 +114,13 @@ Public Module Harness
         Next
     End Sub
 
+    ''' <summary>The program's default form instances.</summary>
+    Friend ReadOnly Property Forms As Global.会议管理系统.My.MyProject.MyForms
+        Get
+            Return Global.会议管理系统.My.MyProject.Forms
+        End Get
+    End Property
+
     ''' <summary>Lets the program's timers and events run for the given time.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim till As Date = Now.AddMilliseconds(milliseconds)
@@ -224,6 +231,6 @@ Public Module Harness
     ''' <summary>Makes a cell of the grid current and raises MouseDoubleClick, as a double-click on the cell does.</summary>
     Public Sub DoubleClickCell(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal column As Integer = 1)
         grid.CurrentCell = grid.Rows(row).Cells(column)
-        raise(grid, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        MouseDoubleClick(grid)
     End Sub
 End Module

@@ -157,14 +157,6 @@ Public Class MeetingListTests
         Assert.Contains("无查询结果，请确认。", Messages)
     End Sub
 
-    ''' <summary>Drags a control by the given distance with the left button, as the mouse does.</summary>
-    Private Shared Sub Drag(ByVal c As Control, ByVal dx As Integer, ByVal dy As Integer)
-        Dim raise = Sub(name As String, x As Integer, y As Integer) c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
-        raise("OnMouseDown", 2, 2)
-        raise("OnMouseMove", 2 + dx, 2 + dy)
-        raise("OnMouseUp", 2 + dx, 2 + dy)
-    End Sub
-
     <Fact>
     Public Sub LayoutWindowTemplatesOffsetsSavePreviewAndTestPrint()
         Dim main As hydjmain = Login()

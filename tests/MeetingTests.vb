@@ -314,12 +314,6 @@ End Class
 
 ''' <summary>Steps the meeting tests share: staff, a meeting filled in and saved, modal windows.</summary>
 Friend Module MeetingSteps
-    Friend ReadOnly Property Forms As Global.会议管理系统.My.MyProject.MyForms
-        Get
-            Return Global.会议管理系统.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>Two people in 办公室 and one in a second department, with mobile numbers.</summary>
     Friend Sub Staff(Optional ByVal db As String = "sysdb")
         Sql("insert into bm_bm (bmid, bmmc, bmdm, px, qybj) values (2, '财务科', 'CWK', 2, 1);" &

@@ -10,12 +10,6 @@ Public Class SmsWindowsTests
         Fresh()
     End Sub
 
-    Private ReadOnly Property Forms As Global.会议管理系统.My.MyProject.MyForms
-        Get
-            Return Global.会议管理系统.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>Staff of 办公室; 王五 has no birth date.</summary>
     Private Sub AddStaff(Optional ByVal db As String = "sysdb")
         Sql("insert into bm_czy (czybm, czy, czydlm, rid, bmid, csrq, sjhm, px, qybj) values " &

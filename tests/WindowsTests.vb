@@ -6,12 +6,6 @@ Public Class WindowsTests
         Fresh()
     End Sub
 
-    Private ReadOnly Property Forms As Global.会议管理系统.My.MyProject.MyForms
-        Get
-            Return Global.会议管理系统.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>Registers a meeting through hydjnew as the user does; returns its number.</summary>
     Private Function register(ByVal main As hydjmain, ByVal name As String) As String
         Click(main.PictureBox7)
@@ -80,8 +74,7 @@ Public Class WindowsTests
         Assert.Equal(1, Module1.newhydjts)
         Assert.Equal("1", f.Label1.Text)
         Assert.Equal(Color.IndianRed, f.DataGridView1.Rows(0).DefaultCellStyle.BackColor)
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
-        f.DataGridView1.GetType().GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DataGridView1, {New MouseEventArgs(MouseButtons.Left, 2, 5, 30, 0)})
+        DoubleClickCell(f.DataGridView1, 0, 0)
         Pump()
         Assert.Equal("BH_7", Module1.curselecthybh)
         Assert.True(Forms.hydjnew.Visible)
