@@ -97,6 +97,8 @@ Public Class hydjlist
             oleDbDataAdapter1.Dispose()
             oleDbCommand1.Dispose()
             For x As Integer = 0 To DataGridView1.Rows.Count - 1
+                ' Mono's rows share the template's style object; each row takes its own copy.
+                DataGridView1.Rows(x).DefaultCellStyle = New DataGridViewCellStyle(DataGridView1.RowTemplate.DefaultCellStyle)
                 ' Approved: LightYellow; with participants: LightSeaGreen; voided: IndianRed.
                 If Not Trim(Format(DataGridView1.Rows(x).Cells(4).Value, "yyyy-MM-dd")) = "9999-12-31" Then
                     DataGridView1.Rows(x).DefaultCellStyle.BackColor = Color.LightYellow

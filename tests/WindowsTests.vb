@@ -74,6 +74,11 @@ Public Class WindowsTests
         Assert.Equal(1, Module1.newhydjts)
         Assert.Equal("1", f.Label1.Text)
         Assert.Equal(Color.IndianRed, f.DataGridView1.Rows(0).DefaultCellStyle.BackColor)
+        ' A meeting that stands keeps its own colour beside the voided one.
+        Sql("insert into dj_hydjb (hybh, czybm, czrq, hymc, hysj, pssj, cjr, zfrq) values ('BH_8', 1, now() - interval '1 minute', '会议', now(), '9999-12-31', '', '9999-12-31')")
+        Click(f.PictureBox2)
+        Assert.Equal(Color.IndianRed, f.DataGridView1.Rows(0).DefaultCellStyle.BackColor)
+        Assert.NotEqual(Color.IndianRed, f.DataGridView1.Rows(1).DefaultCellStyle.BackColor)
         DoubleClickCell(f.DataGridView1, 0, 0)
         Pump()
         Assert.Equal("BH_7", Module1.curselecthybh)
