@@ -105,6 +105,11 @@ Public Class LoginTests
 
     <Fact>
     Public Sub CancelClosesTheLoginWindowAndKeepsItsPlace()
+        ' A first start: no saved settings yet.
+        For Each saved As String In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            IO.File.Delete(saved)
+        Next
+        Global.会议管理系统.My.MySettings.Default.Reload()
         Dim f As LoginForm1 = Global.会议管理系统.My.MyProject.Forms.LoginForm1
         f.Show()
         Pump()
@@ -116,5 +121,9 @@ Public Class LoginTests
         Assert.Equal("180", Global.会议管理系统.My.MySettings.Default("lptop"))
         Assert.False(Application.OpenForms.OfType(Of hydjmain).Any())
         Assert.Equal(0L, Sql("select count(*) from dj_log"))
+        ' The settings saved at the end of this start are read by the next, whose login opens the main window.
+        Global.会议管理系统.My.MySettings.Default.Save()
+        Global.会议管理系统.My.MySettings.Default.Reload()
+        Assert.True(Login().Visible)
     End Sub
 End Class
