@@ -249,8 +249,9 @@ create table xt_mk (
     qybj integer
 );
 
+-- A role's modules go with it: a new role may take a deleted role's rid again.
 create table xt_mkroledy (
-    rid integer not null,
+    rid integer not null references xt_role on delete cascade,
     mkxh integer not null,
     primary key (rid, mkxh)
 );

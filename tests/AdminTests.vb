@@ -102,6 +102,12 @@ Public Class AdminTests
         Assert.Contains("请确认是否删除所选角色？" & vbCrLf & "该角色确保未分配！", Messages)
         Assert.Equal(0L, Sql("select count(*) from xt_role where rid = 2"))
         Assert.Equal(1, f.DataGridView1.Rows.Count)
+        ' The next role takes rid 2 again, with only its own modules.
+        Click(f.PictureBox1)
+        f.qzmcbox.Text = "查询员"
+        tick(f.ryxzdgv, "11、会议登记", "12、登记查询")
+        Click(f.PictureBox3)
+        Assert.Equal("11,12", Sql("select string_agg(mkxh::text, ',' order by mkxh) from xt_mkroledy where rid = 2"))
     End Sub
 
     <Fact>
