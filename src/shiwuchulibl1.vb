@@ -38,6 +38,10 @@ Public Class shiwuchulibl1
         If ComboBox2.Text = "办理人员" Then
             sqlfilter = "b.blry"
         End If
+        ' A progress note that holds the word: the subquery takes the word too.
+        If ComboBox2.Text = "办理情况" Then
+            sqlfilter = "(select max(c.blqk) from dj_swblqkb c where c.swbh=b.swbh and c.blqk like ?)"
+        End If
 
         Dim orderby As String = "b.blry"
 
@@ -95,6 +99,7 @@ Public Class shiwuchulibl1
                 Next
             Else
                 cmd.Parameters.AddWithValue("?", likestr)
+                If ComboBox2.Text = "办理情况" Then cmd.Parameters.AddWithValue("?", likestr)
             End If
             da.SelectCommand = cmd
             da.Fill(ds, "swd")

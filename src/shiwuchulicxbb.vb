@@ -30,6 +30,8 @@ Public Class shiwuchulicxbb
         If ComboBox2.Text = "事务内容" Then aa = "b.swnr"
         If ComboBox2.Text = "事务要求" Then aa = "b.blyq"
         If ComboBox2.Text = "办理人员" Then aa = "b.blry"
+        ' A progress note that holds the word: the subquery takes the word too.
+        If ComboBox2.Text = "办理情况" Then aa = "(select max(c.blqk) from dj_swblqkb c where c.swbh=b.swbh and c.blqk like ?)"
         ' Only "sql" and "access" build a query; the two branches differ only in the date
         ' comparison.
         If sjklx = "sql" Then
@@ -97,6 +99,7 @@ Public Class shiwuchulicxbb
             ' the eight LIKE clauses, and any single field needs 1. An empty keyword becomes "%%",
             ' which matches every non-null value.
             Dim gjzcount As Integer = If(ComboBox2.SelectedIndex = 0, 8, 1)
+            If ComboBox2.Text = "办理情况" Then gjzcount = 2
             For k As Integer = 1 To gjzcount
                 mycommand1.Parameters.AddWithValue("@gjz" & k, "%" & gjz & "%")
             Next

@@ -21,6 +21,8 @@ Public Class shiwuchulixg
         If ComboBox2.Text = "事务内容" Then tiaojianstr = "b.swnr"
         If ComboBox2.Text = "事务要求" Then tiaojianstr = "b.blyq"
         If ComboBox2.Text = "办理人员" Then tiaojianstr = "b.blry"
+        ' A progress note that holds the word: the subquery takes the word too.
+        If ComboBox2.Text = "办理情况" Then tiaojianstr = "(select max(c.blqk) from dj_swblqkb c where c.swbh=b.swbh and c.blqk like ?)"
 
         ' sjklx chooses the dialect. The sql branch passes dates as string literals, and the
         ' access branch wraps them in cdate(). If sjklx is any other value, sqlstr stays empty.
@@ -106,6 +108,7 @@ Public Class shiwuchulixg
             ' %keyword%, so an empty keyword becomes %% and matches any non-null value.
             Dim canshushu As Integer = 1
             If ComboBox2.SelectedIndex = 0 Then canshushu = 8
+            If ComboBox2.Text = "办理情况" Then canshushu = 2
             For ip As Integer = 1 To canshushu
                 sqlcommand.Parameters.AddWithValue("?", "%" & guanjianzi & "%")
             Next

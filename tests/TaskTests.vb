@@ -283,6 +283,32 @@ Public Class TaskTests
         Assert.Empty(Messages)
     End Sub
 
+    ' 办理情况 finds the tasks whose progress notes hold the word, in each of the three lists.
+    <Fact>
+    Public Sub TheListsFindATaskByItsProgressNotes()
+        Dim main As hydjmain = Login()
+        newtask("整理档案", "张三")
+        entry().Close()
+        Dim b As String = newtask("采购文具", "李四").swbhLabel.Text
+        entry().Close()
+        Sql("insert into dj_swblqkb (swbh, czybm, czrq, zfrq, blqk) values ('" & b & "', 1, now(), '9999-12-31', '报价已收到')")
+        Messages.Clear()
+        main.事务处理ToolStripMenuItem.PerformClick()
+        main.事务类型ToolStripMenuItem.PerformClick()
+        main.事务登记清册ToolStripMenuItem.PerformClick()
+        Pump()
+        For Each w As Form In New Form() {Forms.shiwuchulixg, Forms.shiwuchulibl1, Forms.shiwuchulicxbb}
+            Dim field As ComboBox = w.Controls.Find("ComboBox2", True)(0)
+            Dim grid As DataGridView = w.Controls.Find("DataGridView1", True)(0)
+            field.SelectedIndex = 9
+            w.Controls.Find("TextBox1", True)(0).Text = "报价"
+            Click(w.Controls.Find("PictureBox2", True)(0))
+            Assert.Equal(1, grid.Rows.Count)
+            Assert.Equal(b, grid.Rows(0).Cells(1).Value)
+        Next
+        Assert.Empty(Messages)
+    End Sub
+
     <Fact>
     Public Sub TaskTypesAreAddedChangedAndDeleted()
         Dim main As hydjmain = Login()
