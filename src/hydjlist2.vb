@@ -207,15 +207,27 @@ Public Class hydjlist2
         ' Index 0 is the top row, so there is nothing further to scroll up to.
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
+            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
-        ' The grid shows 7 rows: (154 - 24 header) / 18 per row = 7.2. Scrolling stops once the
-        ' last row is in view.
-        If DataGridView1.FirstDisplayedScrollingRowIndex + 7 < DataGridView1.Rows.Count Then
+        ' The grid shows 7 rows as designed, (154 - 24 header) / 18 per row = 7.2, more where the
+        ' window is scaled up. Scrolling stops once the last row is in view.
+        If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1
+            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
         End If    
+    End Sub
+
+    ''' <summary>
+    ''' Shows the rows from the given one. Mono's grid does not scroll to FirstDisplayedScrollingRowIndex,
+    ''' only to show its current cell: from the top, the row that ends such a view is made current.
+    ''' </summary>
+    Private Sub showfromrow(ByVal first As Integer)
+        Dim last As Integer = Math.Min(first + DataGridView1.DisplayedRowCount(False), DataGridView1.Rows.Count) - 1
+        DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
+        DataGridView1.CurrentCell = DataGridView1.Rows(last).Cells(0)
     End Sub
 
     Private Sub PictureBox4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.MouseEnter

@@ -91,6 +91,31 @@ Public Class WindowsTests
         Assert.True(f.Panel1.Visible)
     End Sub
 
+    ' Jobs 19 and 20: each click on an arrow moves the rows by one, down while rows are hidden
+    ' below and up back to the first.
+    <Fact>
+    Public Sub TheArrowsOfTodaysListsMoveTheRowsByOne()
+        Sql("insert into dj_hydjb (hybh, czybm, czrq, hymc, hysj, pssj, cjr, zfrq) select 'BH_' || g, 1, now(), '会议', now(), '9999-12-31', '', '9999-12-31' from generate_series(1, 11) g")
+        Dim main As hydjmain = Login()
+        Click(main.PictureBox11)
+        Click(main.PictureBox10)
+        Pump()
+        For Each w As Form In New Form() {Forms.hydjlist, Forms.hydjlist2}
+            Dim grid As DataGridView = w.Controls.Find("DataGridView1", True)(0)
+            Dim top = Function() Enumerable.Range(0, grid.Rows.Count).First(Function(i) grid.GetRowDisplayRectangle(i, False).Height > 0)
+            Dim hidden As Integer = grid.Rows.Count - grid.DisplayedRowCount(False)
+            Assert.True(hidden > 0)
+            For i As Integer = 1 To hidden + 1
+                Click(w.Controls.Find("PictureBox4", True)(0))
+                Assert.Equal(Math.Min(i, hidden), top())
+            Next
+            For i As Integer = hidden - 1 To 0 Step -1
+                Click(w.Controls.Find("PictureBox5", True)(0))
+                Assert.Equal(i, top())
+            Next
+        Next
+    End Sub
+
     <Fact>
     Public Sub TodaysRegistrationsDockUnderTodaysMeetingsWhenThatIsDocked()
         Dim main As hydjmain = Login()
