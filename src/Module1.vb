@@ -1228,4 +1228,15 @@ Public Function getroleidbyname(ByVal rname As String) As Integer
 
     End Try
 End Function
+''' <summary>
+''' Each PrintPage handler calls this first. On a printer's page under Mono, lines and images take
+''' hundredths of an inch, but strings are placed in points and drawn 100/72 the preview's size. In
+''' points scaled by 0.72 all land where the preview has them, at its size. The scale is set, not
+''' multiplied: Mono gives every page of a print the same Graphics. Preview and Windows stay as they are.
+''' </summary>
+Public Sub setprnunit(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+    If Type.GetType("Mono.Runtime") Is Nothing OrElse CType(sender, Printing.PrintDocument).PrintController.IsPreview Then Exit Sub
+    e.Graphics.PageUnit = GraphicsUnit.Point
+    e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+End Sub
 End Module

@@ -640,6 +640,7 @@ Public Class hydjnew
     ''' through AddHandler). It reads the controls directly, so unsaved edits print as they stand.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        setprnunit(sender, e)
         Dim x1, y1, x2, y2, x3, y3, x4, y4, x5, y5, x6, y6, x7, y7, x8, y8, x9, y9, x10, y10, x11, y11, x12, y12, x13, y13, x14, y14, x15, y15 As Integer
         Dim mastbdygskbs As Integer
         Dim cms1 As New OleDb.OleDbCommand

@@ -514,6 +514,7 @@ Public Class hydjprntest1
     ''' positions, not from the database.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        setprnunit(sender, e)
         Dim x0, xbf As Integer
         x0 = Panel2.Width
         xbf = Panel2.Height

@@ -653,6 +653,7 @@ Public Class shiwuchuli
     ''' printed on continuation pages, notes first, then content.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        setprnunit(sender, e)
         Dim charsFitted, linesFilled As Integer
         Dim mycomm As New OleDb.OleDbCommand
         Dim myread As OleDb.OleDbDataReader

@@ -206,6 +206,7 @@ Public Class shiwudanprn1
     ''' boxes that shiwuchuli prints the task sheet with.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        setprnunit(sender, e)
         Dim rytdate As New Rectangle(0, 0, 827, 1169)
         e.Graphics.DrawImage(backImage, rytdate)
         Dim font As Drawing.Font

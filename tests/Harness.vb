@@ -233,4 +233,27 @@ Public Module Harness
         grid.CurrentCell = grid.Rows(row).Cells(column)
         MouseDoubleClick(grid)
     End Sub
+
+    ''' <summary>
+    ''' Runs the print, which goes to the default printer (CUPS-PDF), and returns the first page of the
+    ''' PDF that holds the text, as pdftoppm draws it at 100 dpi (a hundredth of an inch a pixel).
+    ''' CUPS-PDF writes a root job's PDF into /root/PDF (Out in /etc/cups/cups-pdf.conf).
+    ''' </summary>
+    Public Function PrintedPage(ByVal text As String, ByVal print As Action) As Bitmap
+        Dim pdfs As Func(Of String()) = Function() {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS"}.Where(AddressOf Directory.Exists).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).ToArray()
+        Dim before As String() = pdfs()
+        print()
+        Dim till As Date = Now.AddSeconds(60)
+        Do While Now < till
+            Pump(500)
+            For Each pdf As String In pdfs().Except(before).Where(Function(f) File.GetLastWriteTime(f) < Now.AddSeconds(-1))
+                Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                If Not p.StandardOutput.ReadToEnd().Contains(text) Then Continue For
+                Dim png As String = Path.Combine(Folder, "printed")
+                Process.Start("pdftoppm", "-r 100 -png -singlefile """ & pdf & """ """ & png & """").WaitForExit()
+                Return New Bitmap(png & ".png")
+            Next
+        Loop
+        Return Nothing
+    End Function
 End Module

@@ -177,6 +177,27 @@ Public Class TaskTests
         Assert.Equal(counts(0), counts(1))
     End Sub
 
+    ''' <summary>The smallest rectangle that holds the page's dark pixels.</summary>
+    Private Function inkbox(ByVal page As Bitmap) As Rectangle
+        For x As Integer = 0 To page.Width - 1
+            For y As Integer = 0 To page.Height - 1
+                If page.GetPixel(x, y).GetBrightness() < 0.5 Then inkbox = If(inkbox.IsEmpty, New Rectangle(x, y, 1, 1), Rectangle.Union(inkbox, New Rectangle(x, y, 1, 1)))
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub ThePrintedTaskSheetHasThePreviewsLayout()
+        Login()
+        Dim name As String = "T" & Now.Ticks
+        Dim f As shiwuchuli = newtask(name)
+        CatchPreview()
+        Click(f.PictureBox14)
+        Dim printed As Rectangle = inkbox(PrintedPage(name, Sub() Click(f.PictureBox6)))
+        Dim preview As Rectangle = inkbox(CType(PreviewPages(0), Bitmap))
+        Assert.True(Rectangle.Inflate(preview, 4, 4).Contains(printed) AndAlso Rectangle.Inflate(printed, 4, 4).Contains(preview), preview.ToString & " printed " & printed.ToString)
+    End Sub
+
     <Fact>
     Public Sub TheTaskListSearchesVoidsTheSelectedExportsAndOpens()
         Dim main As hydjmain = Login()
