@@ -361,6 +361,7 @@ Partial Class hydjnew
         Me.hybhLabel.AutoSize = True
         Me.hybhLabel.BackColor = System.Drawing.Color.Transparent
         Me.hybhLabel.Location = New System.Drawing.Point(493, 100)
+        Me.hybhLabel.MinimumSize = New System.Drawing.Size(1, 0)
         Me.hybhLabel.Name = "hybhLabel"
         Me.hybhLabel.Size = New System.Drawing.Size(0, 12)
         Me.hybhLabel.TabIndex = 27

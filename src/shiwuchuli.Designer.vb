@@ -144,6 +144,7 @@ Partial Class shiwuchuli
         Me.swbhLabel.AutoSize = True
         Me.swbhLabel.BackColor = System.Drawing.Color.Transparent
         Me.swbhLabel.Location = New System.Drawing.Point(523, 107)
+        Me.swbhLabel.MinimumSize = New System.Drawing.Size(1, 0)
         Me.swbhLabel.Name = "swbhLabel"
         Me.swbhLabel.Size = New System.Drawing.Size(0, 12)
         Me.swbhLabel.TabIndex = 27

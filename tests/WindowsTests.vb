@@ -21,6 +21,26 @@ Public Class WindowsTests
         Return hybh
     End Function
 
+    ''' <summary>Whether the screen shows the control's own colour at its centre, not a control under it.</summary>
+    Private Function onscreen(ByVal c As Control) As Boolean
+        Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)), Point.Empty, New Size(1, 1))
+            Return b.GetPixel(0, 0).ToArgb() = c.BackColor.ToArgb()
+        End Using
+    End Function
+
+    ' Jobs 13 and 24: the empty number label of a new record leaves the designer's stacking as it is.
+    <Fact>
+    Public Sub ANewMeetingAndANewTaskShowTheirBoxesAboveTheBackground()
+        Dim main As hydjmain = Login()
+        Click(main.PictureBox7)
+        Pump(1000)
+        Assert.True(onscreen(Forms.hydjnew.cjrbox))
+        main.事务录入ToolStripMenuItem.PerformClick()
+        Pump(1000)
+        Assert.True(onscreen(Forms.shiwuchuli.blrybox))
+    End Sub
+
     ' Job 12
     <Fact>
     Public Sub AboutShowsTheProgramsInformationAndOkClosesIt()
