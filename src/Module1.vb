@@ -1235,6 +1235,9 @@ End Function
 ''' multiplied: Mono gives every page of a print the same Graphics. Preview and Windows stay as they are.
 ''' </summary>
 Public Sub setprnunit(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+    ' Mono's MonthCalendar, made by each DateTimePicker, sets NoWrap on the one shared GenericTypographic
+    ' format, with which the task sheet's boxes are drawn; they wrap again, on the preview too.
+    StringFormat.GenericTypographic.FormatFlags = StringFormat.GenericTypographic.FormatFlags And Not StringFormatFlags.NoWrap
     If Type.GetType("Mono.Runtime") Is Nothing OrElse CType(sender, Printing.PrintDocument).PrintController.IsPreview Then Exit Sub
     e.Graphics.PageUnit = GraphicsUnit.Point
     e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)

@@ -173,7 +173,8 @@ Public Class TaskTests
             Click(f.PictureBox14)
             counts.Add(PreviewPages.Count)
         Next
-        Assert.True(counts(0) > 1)
+        ' The content wraps in its box and the rest fills one page more.
+        Assert.Equal(2, counts(0))
         Assert.Equal(counts(0), counts(1))
     End Sub
 
