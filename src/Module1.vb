@@ -1242,4 +1242,14 @@ Public Sub setprnunit(ByVal sender As Object, ByVal e As Printing.PrintPageEvent
     e.Graphics.PageUnit = GraphicsUnit.Point
     e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 End Sub
+''' <summary>
+''' Shows the grid's rows from the given one, for the arrows of hydjlist and hydjlist2. Mono's grid does
+''' not scroll to FirstDisplayedScrollingRowIndex, only to show its current cell: from the top, the row
+''' that ends such a view is made current.
+''' </summary>
+Public Sub showfromrow(ByVal grid As DataGridView, ByVal first As Integer)
+    Dim last As Integer = Math.Min(first + grid.DisplayedRowCount(False), grid.Rows.Count) - 1
+    grid.CurrentCell = grid.Rows(0).Cells(0)
+    grid.CurrentCell = grid.Rows(last).Cells(0)
+End Sub
 End Module

@@ -180,7 +180,7 @@ Public Class hydjlist
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
-            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
     End Sub
 
@@ -188,18 +188,8 @@ Public Class hydjlist
         ' The rows that the grid shows: 7 as designed, more where the window is scaled up.
         If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1
-            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Shows the rows from the given one. Mono's grid does not scroll to FirstDisplayedScrollingRowIndex,
-    ''' only to show its current cell: from the top, the row that ends such a view is made current.
-    ''' </summary>
-    Private Sub showfromrow(ByVal first As Integer)
-        Dim last As Integer = Math.Min(first + DataGridView1.DisplayedRowCount(False), DataGridView1.Rows.Count) - 1
-        DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
-        DataGridView1.CurrentCell = DataGridView1.Rows(last).Cells(0)
     End Sub
 
     Private Sub PictureBox4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.MouseEnter

@@ -207,7 +207,7 @@ Public Class hydjlist2
         ' Index 0 is the top row, so there is nothing further to scroll up to.
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
-            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
     End Sub
 
@@ -216,18 +216,8 @@ Public Class hydjlist2
         ' window is scaled up. Scrolling stops once the last row is in view.
         If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1
-            showfromrow(DataGridView1.FirstDisplayedScrollingRowIndex)
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If    
-    End Sub
-
-    ''' <summary>
-    ''' Shows the rows from the given one. Mono's grid does not scroll to FirstDisplayedScrollingRowIndex,
-    ''' only to show its current cell: from the top, the row that ends such a view is made current.
-    ''' </summary>
-    Private Sub showfromrow(ByVal first As Integer)
-        Dim last As Integer = Math.Min(first + DataGridView1.DisplayedRowCount(False), DataGridView1.Rows.Count) - 1
-        DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
-        DataGridView1.CurrentCell = DataGridView1.Rows(last).Cells(0)
     End Sub
 
     Private Sub PictureBox4_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.MouseEnter
