@@ -1243,7 +1243,7 @@ Public Sub setprnunit(ByVal sender As Object, ByVal e As Printing.PrintPageEvent
     e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 End Sub
 ''' <summary>
-''' Shows the grid's rows from the given one, for the arrows of hydjlist and hydjlist2. Mono's grid does
+''' Shows the grid's rows from the given one, for the arrows of hydjlist, hydjlist2 and dxjsjk. Mono's grid does
 ''' not scroll to FirstDisplayedScrollingRowIndex, only to show its current cell: from the top, the row
 ''' that ends such a view is made current.
 ''' </summary>

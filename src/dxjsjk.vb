@@ -148,13 +148,15 @@ Public Class dxjsjk
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
-        ' The grid shows 7 rows; scrolling stops once the last row is in view.
-        If DataGridView1.FirstDisplayedScrollingRowIndex + 7 < DataGridView1.Rows.Count Then
+        ' Scrolling stops once the last row is in view.
+        If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1
+            showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
         End If
     End Sub
 

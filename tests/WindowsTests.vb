@@ -111,7 +111,7 @@ Public Class WindowsTests
         Assert.True(f.Panel1.Visible)
     End Sub
 
-    ' Jobs 19 and 20: each click on an arrow moves the rows by one, down while rows are hidden
+    ' Jobs 19, 20 and 37: each click on an arrow moves the rows by one, down while rows are hidden
     ' below and up back to the first.
     <Fact>
     Public Sub TheArrowsOfTodaysListsMoveTheRowsByOne()
@@ -119,8 +119,10 @@ Public Class WindowsTests
         Dim main As hydjmain = Login()
         Click(main.PictureBox11)
         Click(main.PictureBox10)
+        Sql("insert into dj_sms (fsh, fsrq, dxnr) select '13700000000', localtimestamp - g * interval '1 second', '短信' from generate_series(1, 11) g")
+        Click(main.PictureBox13)
         Pump()
-        For Each w As Form In New Form() {Forms.hydjlist, Forms.hydjlist2}
+        For Each w As Form In New Form() {Forms.hydjlist, Forms.hydjlist2, Forms.dxjsjk}
             Dim grid As DataGridView = w.Controls.Find("DataGridView1", True)(0)
             Dim top = Function() Enumerable.Range(0, grid.Rows.Count).First(Function(i) grid.GetRowDisplayRectangle(i, False).Height > 0)
             Dim hidden As Integer = grid.Rows.Count - grid.DisplayedRowCount(False)
