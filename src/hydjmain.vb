@@ -60,6 +60,8 @@ Public Class hydjmain
         My.MySettings.Default("pleft") = Me.Location.X.ToString
         My.MySettings.Default("ptop") = Me.Location.Y.ToString
         writetolog(czy_qj + "退出系统")
+        ' The tray icon goes before the program ends: Mono's finalizer cannot remove it once X is closed.
+        NotifyIcon1.Dispose()
         LoginForm1.Close()
     End Sub
 
