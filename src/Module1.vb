@@ -1245,11 +1245,24 @@ End Sub
 ''' <summary>
 ''' Shows the grid's rows from the given one, for the arrows of hydjlist, hydjlist2 and dxjsjk. Mono's grid does
 ''' not scroll to FirstDisplayedScrollingRowIndex, only to show its current cell: from the top, the row
-''' that ends such a view is made current.
+''' that ends such a view is made current, in the first visible column, and no row stays selected. A new
+''' binding shows the top but keeps the scroll bar's old place, so the bottom row is shown first.
 ''' </summary>
 Public Sub showfromrow(ByVal grid As DataGridView, ByVal first As Integer)
     Dim last As Integer = Math.Min(first + grid.DisplayedRowCount(False), grid.Rows.Count) - 1
-    grid.CurrentCell = grid.Rows(0).Cells(0)
-    grid.CurrentCell = grid.Rows(last).Cells(0)
+    Dim col As Integer = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
+    grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(col)
+    grid.CurrentCell = grid.Rows(0).Cells(col)
+    grid.CurrentCell = grid.Rows(last).Cells(col)
+    grid.ClearSelection()
+End Sub
+''' <summary>
+''' Sets FirstDisplayedScrollingRowIndex to the row that the grid really shows at the top, before an arrow
+''' moves from it. Mono only stores that index: a new binding or the wheel moves the view, not the index.
+''' </summary>
+Public Sub findtoprow(ByVal grid As DataGridView)
+    For i As Integer = 0 To grid.Rows.Count - 1
+        If grid.GetRowDisplayRectangle(i, False).Height > 0 Then grid.FirstDisplayedScrollingRowIndex = i : Exit Sub
+    Next
 End Sub
 End Module

@@ -146,6 +146,7 @@ Public Class dxjsjk
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+        findtoprow(DataGridView1)
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
             showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
@@ -153,6 +154,7 @@ Public Class dxjsjk
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+        findtoprow(DataGridView1)
         ' Scrolling stops once the last row is in view.
         If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1

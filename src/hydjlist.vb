@@ -178,6 +178,7 @@ Public Class hydjlist
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+        findtoprow(DataGridView1)
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
             showfromrow(DataGridView1, DataGridView1.FirstDisplayedScrollingRowIndex)
@@ -185,6 +186,7 @@ Public Class hydjlist
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+        findtoprow(DataGridView1)
         ' The rows that the grid shows: 7 as designed, more where the window is scaled up.
         If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then
             DataGridView1.FirstDisplayedScrollingRowIndex += 1

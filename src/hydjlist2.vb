@@ -204,6 +204,7 @@ Public Class hydjlist2
     End Sub
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+        findtoprow(DataGridView1)
         ' Index 0 is the top row, so there is nothing further to scroll up to.
         If Not DataGridView1.FirstDisplayedScrollingRowIndex < 1 Then
             DataGridView1.FirstDisplayedScrollingRowIndex -= 1
@@ -212,6 +213,7 @@ Public Class hydjlist2
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+        findtoprow(DataGridView1)
         ' The grid shows 7 rows as designed, (154 - 24 header) / 18 per row = 7.2, more where the
         ' window is scaled up. Scrolling stops once the last row is in view.
         If DataGridView1.FirstDisplayedScrollingRowIndex + DataGridView1.DisplayedRowCount(False) < DataGridView1.Rows.Count Then

@@ -111,8 +111,9 @@ Public Class WindowsTests
         Assert.True(f.Panel1.Visible)
     End Sub
 
-    ' Jobs 19, 20 and 37: each click on an arrow moves the rows by one, down while rows are hidden
-    ' below and up back to the first.
+    ' Jobs 19, 20 and 37: each click on an arrow moves the rows by one from the row shown at the top,
+    ' also after a refresh has moved the view, down while rows are hidden below and up back to the
+    ' first, and leaves no row selected.
     <Fact>
     Public Sub TheArrowsOfTodaysListsMoveTheRowsByOne()
         Sql("insert into dj_hydjb (hybh, czybm, czrq, hymc, hysj, pssj, cjr, zfrq) select 'BH_' || g, 1, now(), '会议', now(), '9999-12-31', '', '9999-12-31' from generate_series(1, 11) g")
@@ -127,9 +128,12 @@ Public Class WindowsTests
             Dim top = Function() Enumerable.Range(0, grid.Rows.Count).First(Function(i) grid.GetRowDisplayRectangle(i, False).Height > 0)
             Dim hidden As Integer = grid.Rows.Count - grid.DisplayedRowCount(False)
             Assert.True(hidden > 0)
+            Click(w.Controls.Find("PictureBox4", True)(0))
+            Click(w.Controls.Find("PictureBox2", True)(0))
             For i As Integer = 1 To hidden + 1
                 Click(w.Controls.Find("PictureBox4", True)(0))
                 Assert.Equal(Math.Min(i, hidden), top())
+                Assert.Equal(0, grid.SelectedCells.Count)
             Next
             For i As Integer = hidden - 1 To 0 Step -1
                 Click(w.Controls.Find("PictureBox5", True)(0))
