@@ -186,6 +186,11 @@ Public Class Dialog1
             getdatadridview()
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
+            If zfsl > 0 Then
+                writetolog(czy_qj & "作废了 " & Str(zfsl) & " 条联系单位信息")
+                getdatadridview()
+            End If
         End Try
     End Sub
 
