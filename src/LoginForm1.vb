@@ -54,6 +54,7 @@ Public Class LoginForm1
             Timer2.Interval = 1000
             Timer2.Enabled = True
         Catch ex As Exception
+            Me.Opacity = 1.0
             MsgBox("登录出错，请检查配置信息。", MsgBoxStyle.Critical, "登录提示")
         End Try
     End Sub
@@ -100,7 +101,7 @@ Public Class LoginForm1
                         regcun.SetValue("version_client", My.Application.Info.Version.ToString)
                     End If
                 End If
-                My.Computer.Registry.CurrentUser.Close()
+                regcun.Close()
                 Call conntosql()
 
 
@@ -172,6 +173,8 @@ Public Class LoginForm1
                         sdr.Close()
                         sqlmd.Dispose()
                     Else
+                        sdr.Close()
+                        sqlmd.Dispose()
                         MsgBox("你输入的登录名或密码错误，请重新输入！", MsgBoxStyle.Critical, "登录提示")
                         Call writetolog(loginname & "登录失败")
 
@@ -217,7 +220,7 @@ Public Class LoginForm1
                         regcun.SetValue("version_client", My.Application.Info.Version.ToString)
                     End If
                 End If
-                My.Computer.Registry.CurrentUser.Close()
+                regcun.Close()
                 Call conntosql()
 
 
@@ -291,6 +294,8 @@ Public Class LoginForm1
                     Else
                         MsgBox("你输入的登录名或密码错误，请重新输入！", MsgBoxStyle.Critical, "登录提示")
                         Call writetolog(loginname & "登录失败")
+                        sdr.Close()
+                        sqlmd.Dispose()
 
                     End If
                 End If
