@@ -511,7 +511,7 @@ End Function
 Public Function getczybmxx(ByVal czybm As Integer, ByVal lx As Integer) As String
     Dim tcm As System.Data.OleDb.OleDbCommand
     Dim tcm1 As System.Data.OleDb.OleDbCommand
-    Dim tdtr As System.Data.OleDb.OleDbDataReader
+    Dim tdtr As System.Data.OleDb.OleDbDataReader = Nothing
     Dim tsql As String
     Dim tstr As String
 
@@ -529,10 +529,11 @@ Public Function getczybmxx(ByVal czybm As Integer, ByVal lx As Integer) As Strin
             If lx = 1 Then getczybmxx = Trim(Str(tdtr("bmid")))
             If lx = 2 Then getczybmxx = Trim(tdtr("bmdm"))
             If lx = 3 Then getczybmxx = Trim(tdtr("bmmc"))
-            If lx = 5 Then getczybmxx = Trim(Str(tdtr("czy")))
+            If lx = 5 Then getczybmxx = Trim(tdtr("czy"))
         End If
         tdtr.Close()
     Catch ex As Exception
+        If tdtr IsNot Nothing Then tdtr.Close()
         MsgBox("根据人员编码取部门信息出错！" + ex.ToString)
     End Try
 
@@ -1052,13 +1053,13 @@ Public Function getczytel(ByVal czyhzmc As String, ByVal lx As Integer) As Strin
     getczytel = tsjhm
 End Function
 ''' <summary>
-''' The time parts are not zero-padded, so the number's length varies with the date and time.
+''' The time parts are zero-padded, so the number's length is fixed.
 ''' </summary>
 Public Function getcurswbh() As String
     Dim tmst As String
     Dim dateValue As Date
     dateValue = Now
-    tmst = "SWBH" + dateValue.Year.ToString + dateValue.Month.ToString + dateValue.Day.ToString + dateValue.Hour.ToString + dateValue.Minute.ToString + dateValue.Second.ToString + dateValue.Millisecond.ToString
+    tmst = "SWBH" + dateValue.ToString("yyyyMMddHHmmssfff")
     getcurswbh = tmst
 End Function
 
