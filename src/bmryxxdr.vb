@@ -42,29 +42,30 @@ Public Class bmryxxdr
         Try
 
             Dim strConn As String = "Provider=Microsoft.Jet.OleDb.4.0;data source=" + FileFullPath + ";Extended Properties='Excel 8.0; HDR=yes; IMEX=1'"
-            ' For .xlsx, HDR=NO makes the provider return the sheet's first row as data with
-            ' columns named F1, F2, ... The extension test is case-sensitive, so a name ending in
+            ' For .xlsx, HDR=yes makes the provider take the sheet's first row as the column
+            ' names. The extension test is case-sensitive, so a name ending in
             ' "XLS" falls back to this Ace string.
-            strConn = "Provider=Microsoft.Ace.OleDb.12.0;data source=" + FileFullPath + ";Extended Properties='Excel 12.0; HDR=NO; IMEX=1'"
+            strConn = "Provider=Microsoft.Ace.OleDb.12.0;data source=" + FileFullPath + ";Extended Properties='Excel 12.0; HDR=yes; IMEX=1'"
             If Strings.Right(Trim(FileFullPath), 3) = "xls" Then
                 strConn = "Provider=Microsoft.Jet.OleDb.4.0;data source=" + FileFullPath + ";Extended Properties='Excel 8.0; HDR=yes; IMEX=1'"
             End If
             If Strings.Right(Trim(FileFullPath), 4) = "xlsx" Then
-                strConn = "Provider=Microsoft.Ace.OleDb.12.0;data source=" + FileFullPath + ";Extended Properties='Excel 12.0; HDR=NO; IMEX=1'"
+                strConn = "Provider=Microsoft.Ace.OleDb.12.0;data source=" + FileFullPath + ";Extended Properties='Excel 12.0; HDR=yes; IMEX=1'"
             End If
 
-            Dim conn As OleDbConnection = New OleDbConnection(strConn)
-            conn.Open()
-            Dim ds As DataSet = New DataSet()
-            ' The OLE DB Excel providers address a worksheet as "Name$", which is why the caller
-            ' appends "$". IMEX=1 reads mixed-type columns as text.
-            Dim da As OleDbDataAdapter = New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", SheetName), conn)
-            da.Fill(ds, SheetName)
-            conn.Close()
+            Using conn As OleDbConnection = New OleDbConnection(strConn)
+                conn.Open()
+                Dim ds As DataSet = New DataSet()
+                ' The OLE DB Excel providers address a worksheet as "Name$", which is why the caller
+                ' appends "$". IMEX=1 reads mixed-type columns as text.
+                Dim da As OleDbDataAdapter = New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", SheetName), conn)
+                da.Fill(ds, SheetName)
+                conn.Close()
 
-            ' On any failure the message box is shown and the function returns Nothing, which
-            ' leaves the grid empty.
-            Return ds.Tables(0)
+                ' On any failure the message box is shown and the function returns Nothing, which
+                ' leaves the grid empty.
+                Return ds.Tables(0)
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString(), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
@@ -78,6 +79,7 @@ Public Class bmryxxdr
             DataGridView1.DataSource = Nothing
             DataGridView1.SuspendLayout()
             DataGridView1.Rows.Clear()
+            DataGridView1.ResumeLayout()
             DataGridView1.Refresh()
             TextBox1.Text = ""
         Catch ex As Exception
@@ -91,6 +93,7 @@ Public Class bmryxxdr
             DataGridView1.DataSource = Nothing
             DataGridView1.SuspendLayout()
             DataGridView1.Rows.Clear()
+            DataGridView1.ResumeLayout()
             DataGridView1.Refresh()
             TextBox1.Text = ""
         Catch ex As Exception
@@ -143,11 +146,11 @@ Public Class bmryxxdr
                             exitbm = getbmxx(front1, 1) <> ""
                             If exitbm Then
                                 ' When getbmxx finds this number already in use, getmaxbmid(0, 0)
-                                ' replaces it, and the replacement is written to both bmid and px,
-                                ' so the new department's order no longer matches the sheet.
+                                ' replaces it for bmid, while px keeps the sheet's number,
+                                ' so the new department's order still matches the sheet.
                                 front1 = getmaxbmid(0, 0)
                             End If
-                            sqlcommand1.CommandText = "insert into bm_bm(bmid,bmmc,bmdm,px,qybj) values(" & front1 & ",?,''," & front1 & ",1)"
+                            sqlcommand1.CommandText = "insert into bm_bm(bmid,bmmc,bmdm,px,qybj) values(" & front1 & ",?,''," & CInt(DataGridView1(0, j).Value.ToString) & ",1)"
                             sqlcommand1.Parameters.Clear()
                             sqlcommand1.Parameters.AddWithValue("?", front)
                             sqlcommand1.ExecuteNonQuery()
@@ -168,6 +171,7 @@ Public Class bmryxxdr
                     Next
                     MsgBox("部门信息导入成功。")
                 Catch exc As Exception
+                    MsgBox(exc.Message.ToString(), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
                 End Try
             End If
             '导入人员信息
@@ -207,43 +211,46 @@ Public Class bmryxxdr
                     sqlcommand.Parameters.AddWithValue("?", czy)
 
                     color3 = sqlcommand.ExecuteReader
-                    If color3.HasRows = 0 Then
-                        sqlcommand1.Connection = oleDbConnection1
-                        exitbm = exitczybm(czybm)
-                        If exitbm = True Then
-                            cfczybm = getmaxczybm()
+                    Try
+                        If color3.HasRows = 0 Then
+                            sqlcommand1.Connection = oleDbConnection1
+                            exitbm = exitczybm(czybm)
+                            If exitbm = True Then
+                                cfczybm = getmaxczybm()
+                            Else
+                                cfczybm = czybm
+                            End If
+                            ' Column 0 fills czybm only when that number is free (exitczybm),
+                            ' otherwise getmaxczybm() supplies it, but px always keeps the sheet's
+                            ' number, so sort order follows the sheet even when the code changes.
+                            sqlcommand1.CommandText = "insert into bm_czy(czybm,czy,bmid,xb,csrq,zw,sjhm,px,qybj)" & " values(" & cfczybm & ",?," & bmid1 & ",?,?,?,?," & czybm & ",1)"
+                            ' OLE DB binds "?" parameters by position, so the AddWithValue calls must
+                            ' stay in the same order as the placeholders in the SQL text.
+                            sqlcommand1.Parameters.Clear()
+                            sqlcommand1.Parameters.AddWithValue("?", czy)
+                            sqlcommand1.Parameters.AddWithValue("?", xb)
+                            sqlcommand1.Parameters.AddWithValue("?", csrq)
+                            sqlcommand1.Parameters.AddWithValue("?", zw)
+                            sqlcommand1.Parameters.AddWithValue("?", sjhm)
+                            sqlcommand1.ExecuteNonQuery()
                         Else
-                            cfczybm = czybm
+
+                            sqlcommand1.Connection = oleDbConnection1
+                            sqlcommand1.CommandText = "update bm_czy set bmid=" & bmid1 & ",xb=?,csrq=?,zw=?,sjhm=?,px=" & czybm & "  where czy=?"
+                            ' The parameters again follow placeholder order, with czy last for the
+                            ' WHERE clause. The czybm of an existing person is never changed here.
+                            sqlcommand1.Parameters.Clear()
+                            sqlcommand1.Parameters.AddWithValue("?", xb)
+                            sqlcommand1.Parameters.AddWithValue("?", csrq)
+                            sqlcommand1.Parameters.AddWithValue("?", zw)
+                            sqlcommand1.Parameters.AddWithValue("?", sjhm)
+                            sqlcommand1.Parameters.AddWithValue("?", czy)
+                            sqlcommand1.ExecuteNonQuery()
                         End If
-                        ' Column 0 fills czybm only when that number is free (exitczybm),
-                        ' otherwise getmaxczybm() supplies it, but px always keeps the sheet's
-                        ' number, so sort order follows the sheet even when the code changes.
-                        sqlcommand1.CommandText = "insert into bm_czy(czybm,czy,bmid,xb,csrq,zw,sjhm,px,qybj)" & " values(" & cfczybm & ",?," & bmid1 & ",?,?,?,?," & czybm & ",1)"
-                        ' OLE DB binds "?" parameters by position, so the AddWithValue calls must
-                        ' stay in the same order as the placeholders in the SQL text.
-                        sqlcommand1.Parameters.Clear()
-                        sqlcommand1.Parameters.AddWithValue("?", czy)
-                        sqlcommand1.Parameters.AddWithValue("?", xb)
-                        sqlcommand1.Parameters.AddWithValue("?", csrq)
-                        sqlcommand1.Parameters.AddWithValue("?", zw)
-                        sqlcommand1.Parameters.AddWithValue("?", sjhm)
-                        sqlcommand1.ExecuteNonQuery()
-                    Else
 
-                        sqlcommand1.Connection = oleDbConnection1
-                        sqlcommand1.CommandText = "update bm_czy set bmid=" & bmid1 & ",xb=?,csrq=?,zw=?,sjhm=?,px=" & czybm & "  where czy=?"
-                        ' The parameters again follow placeholder order, with czy last for the
-                        ' WHERE clause. The czybm of an existing person is never changed here.
-                        sqlcommand1.Parameters.Clear()
-                        sqlcommand1.Parameters.AddWithValue("?", xb)
-                        sqlcommand1.Parameters.AddWithValue("?", csrq)
-                        sqlcommand1.Parameters.AddWithValue("?", zw)
-                        sqlcommand1.Parameters.AddWithValue("?", sjhm)
-                        sqlcommand1.Parameters.AddWithValue("?", czy)
-                        sqlcommand1.ExecuteNonQuery()
-                    End If
-
-                    color3.Close()
+                    Finally
+                        color3.Close()
+                    End Try
                 Next
                 MsgBox("人员信息导入成功。")
             End If

@@ -317,8 +317,8 @@ Public Class AdminTests
         Assert.Equal(3, f.DataGridView1.Rows.Count)
         Click(f.PictureBox2)
         Assert.Contains("部门信息导入成功。", Messages)
-        ' 财务科's number 1 is taken by 办公室, so it gets the next free id; 办公室 only changes order.
-        Assert.Equal("1 办公室 7,2 综合科 2,3 财务科 3", Sql("select string_agg(bmid || ' ' || bmmc || ' ' || px, ',' order by bmid) from bm_bm"))
+        ' 财务科's number 1 is taken by 办公室, so it gets the next free id and keeps 1 as order; 办公室 only changes order.
+        Assert.Equal("1 办公室 7,2 综合科 2,3 财务科 1", Sql("select string_agg(bmid || ' ' || bmmc || ' ' || px, ',' order by bmid) from bm_bm"))
 
         Click(f.RadioButton2)
         Assert.True(f.RadioButton2.Checked)
@@ -333,15 +333,15 @@ Public Class AdminTests
                      t.Rows.Cast(Of DataRow).Select(Function(d) String.Join(" ", d.ItemArray)).ToArray())
     End Sub
 
-    ' An .xlsx sheet is opened with HDR=NO, so its first row is data: this workbook has no header row.
+    ' An .xlsx sheet, as an .xls one, takes its column names from its first row.
     <Fact>
-    Public Sub AnXlsxSheetIsImportedFromItsFirstRow()
+    Public Sub AnXlsxSheetIsImportedBelowItsHeaderRow()
         Login().ToolStripMenuItem7.PerformClick()
         Dim f As bmryxxdr = Global.会议管理系统.My.MyProject.Forms.bmryxxdr
         Pump()
         AnswerDialog(f.OpenFileDialog1, IO.Path.Combine(Folder, "bmryxxdr.xlsx"))
         Click(f.PictureBox1)
-        Assert.Equal("F1", f.DataGridView1.Columns(0).HeaderText)
+        Assert.Equal("编号", f.DataGridView1.Columns(0).HeaderText)
         Click(f.PictureBox2)
         Assert.Contains("部门信息导入成功。", Messages)
         Assert.Equal("1 办公室 7,2 综合科 2", Sql("select string_agg(bmid || ' ' || bmmc || ' ' || px, ',' order by bmid) from bm_bm"))
