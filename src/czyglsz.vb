@@ -186,6 +186,8 @@ Public Class czyglsz
             Next
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
+        Finally
+            Me.DataGridView3.ResumeLayout()
         End Try
 
 
