@@ -32,29 +32,30 @@ Public Class dxdr
             If Microsoft.VisualBasic.Right(Trim(tmpFilePath), 3) = "xls" Then strConnect = "Provider=Microsoft.Jet.OleDb.4.0;data source=" & tmpFilePath & ";Extended Properties='Excel 8.0; HDR=yes; IMEX=1'"  '"HDR=NO"表示工作表中的第一行不是标题行 每一列默认为F1,F2...
             If Microsoft.VisualBasic.Right(Trim(tmpFilePath), 4) = "xlsx" Then strConnect = "Provider=Microsoft.Ace.OleDb.12.0;data source=" & tmpFilePath & ";Extended Properties='Excel 12.0; HDR=NO; IMEX=1'"  '"HDR=NO"表示工作表中的第一行不是标题行 每一列默认为F1,F2...
 
-            Dim Ole2007Conn As New OleDbConnection(strConnect)
-            Ole2007Conn.Open()
+            Using Ole2007Conn As New OleDbConnection(strConnect)
+                Ole2007Conn.Open()
 
-            If SheetName = "" Then
-                ' 取得EXCEC文档里所有的表  
-                SheetName = Ole2007Conn.GetSchema("tables").Rows(0).Item(2).ToString
-                Me.ComboBox1.Items.Clear()
-                ' "无选择" sits at index 0 as a placeholder. The sheet-change handler skips reloading
-                ' while it is selected, so filling the list does not load a sheet twice.
-                Me.ComboBox1.Items.Add("无选择")
-                Me.ComboBox1.Text = "无选择"
-                For I As Integer = 0 To Ole2007Conn.GetSchema("tables").Rows.Count - 1
-                    Me.ComboBox1.Items.Add(Ole2007Conn.GetSchema("tables").Rows(I).Item(2).ToString)
-                Next
-            End If
+                If SheetName = "" Then
+                    ' 取得EXCEC文档里所有的表  
+                    SheetName = Ole2007Conn.GetSchema("tables").Rows(0).Item(2).ToString
+                    Me.ComboBox1.Items.Clear()
+                    ' "无选择" sits at index 0 as a placeholder. The sheet-change handler skips reloading
+                    ' while it is selected, so filling the list does not load a sheet twice.
+                    Me.ComboBox1.Items.Add("无选择")
+                    Me.ComboBox1.Text = "无选择"
+                    For I As Integer = 0 To Ole2007Conn.GetSchema("tables").Rows.Count - 1
+                        Me.ComboBox1.Items.Add(Ole2007Conn.GetSchema("tables").Rows(I).Item(2).ToString)
+                    Next
+                End If
 
-            Dim ds As New DataSet
-            ' Sheet names are bracketed because they end in "$" and may contain spaces.
-            Dim dataadapter2007 As New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", SheetName), Ole2007Conn)
-            dataadapter2007.Fill(ds, SheetName)
-            Ole2007Conn.Close()
+                Dim ds As New DataSet
+                ' Sheet names are bracketed because they end in "$" and may contain spaces.
+                Dim dataadapter2007 As New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", SheetName), Ole2007Conn)
+                dataadapter2007.Fill(ds, SheetName)
+                Ole2007Conn.Close()
 
-            Me.DataGridView1.DataSource = ds.Tables(0)
+                Me.DataGridView1.DataSource = ds.Tables(0)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
         End Try
@@ -98,9 +99,9 @@ Public Class dxdr
                         ' If a header appears in more than one column, the value from the last
                         ' such column is kept.
                         For j1 = 0 To DataGridView1.Columns.Count - 1 '如果列名等于“姓名”，则取该列保存
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "姓名" Then sjr = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "手机号码" Then sjhm = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "短信内容" Then dxnr = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "姓名" Then sjr = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "手机号码" Then sjhm = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "短信内容" Then dxnr = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
                         Next
                         ' A missing number is filled by looking up the name (mode 1). A missing
                         ' name is looked up from the number (mode 2) and falls back to "未知", so a
@@ -145,6 +146,7 @@ Public Class dxdr
                     ' throws, the loop stops there, and rows inserted before it stay inserted.
                     MsgBox("短信发送成功。")
                 Catch ex As Exception
+                    MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
                 End Try
             End If
 
@@ -155,9 +157,9 @@ Public Class dxdr
                         sjhm = ""
                         dxnr = ""
                         For j1 = 0 To DataGridView1.Columns.Count - 1 '如果列名等于“姓名”，则取该列保存
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "姓名" Then sjr = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "手机号码" Then sjhm = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
-                            If Trim(DataGridView1.Columns(j1).HeaderText) = "短信内容" Then dxnr = Trim(DataGridView1.Rows.Item(i).Cells(j1).Value.ToString)
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "姓名" Then sjr = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "手机号码" Then sjhm = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
+                            If Trim(DataGridView1.Columns(j1).HeaderText) = "短信内容" Then dxnr = Trim(Convert.ToString(DataGridView1.Rows.Item(i).Cells(j1).Value))
                         Next
                         If sjr <> "" And sjhm = "" Then sjhm = getczytel(sjr, 1)
                         If sjr = "" And sjhm <> "" Then
@@ -190,6 +192,7 @@ Public Class dxdr
                     Next
                     MsgBox("短信发送成功。")
                 Catch ex As Exception
+                    MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
                 End Try
             End If
 
@@ -289,27 +292,28 @@ Public Class dxdr
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
-            ' Any failure while switching sheets is ignored, and the grid keeps whatever it showed
+            ' Any failure while switching sheets is reported, and the grid keeps whatever it showed
             ' before.
             If Me.ComboBox1.Text <> "无选择" Then
                 Dim strConnect As String = "Provider=Microsoft.Jet.OleDb.4.0;data source=" & tmpFilePath & ";Extended Properties='Excel 8.0; HDR=yes; IMEX=1'" '"HDR=NO"表示工作表中的第一行不是标题行 每一列默认为F1,F2...
                 ' Unlike the first load, any file not ending in "xlsx" is reopened with Jet and
                 ' HDR=yes here.
                 If Microsoft.VisualBasic.Right(Trim(tmpFilePath), 4) = "xlsx" Then strConnect = "Provider=Microsoft.Ace.OleDb.12.0;data source=" & tmpFilePath & ";Extended Properties='Excel 12.0; HDR=NO; IMEX=1'"
-                Dim Ole2007Conn As New OleDbConnection(strConnect)
-                Ole2007Conn.Open()
+                Using Ole2007Conn As New OleDbConnection(strConnect)
+                    Ole2007Conn.Open()
 
-                Dim ds As New DataSet
-                Dim dataadapter2007 As New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", Trim(Me.ComboBox1.Text)), Ole2007Conn)
-                dataadapter2007.Fill(ds, Trim(Me.ComboBox1.Text))
-                Ole2007Conn.Close()
+                    Dim ds As New DataSet
+                    Dim dataadapter2007 As New OleDbDataAdapter(String.Format("SELECT * FROM [{0}]", Trim(Me.ComboBox1.Text)), Ole2007Conn)
+                    dataadapter2007.Fill(ds, Trim(Me.ComboBox1.Text))
+                    Ole2007Conn.Close()
 
-                Me.DataGridView1.DataSource = ds.Tables(0)
+                    Me.DataGridView1.DataSource = ds.Tables(0)
+                End Using
 
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示信息")
         End Try
     End Sub
 
