@@ -152,14 +152,14 @@ Public Class hydjlist2
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
             ' One-shot: snapping runs 100 ms after the latest move, and each move re-arms it.
             Timer3.Enabled = True
-            ' The hydjlist test below always reassigns dragwithhydjlist2, so after each move the
-            ' flag reflects only the hydjlist overlap.
+            ' The hydjlist test below keeps an earlier hydjmain overlap, so after each move the
+            ' flag reflects either overlap.
             If Me.Top >= hydjmain.Top - Me.Height And Me.Top <= hydjmain.Top + hydjmain.Height And Me.Left >= hydjmain.Left - Me.Width And Me.Left <= hydjmain.Left + hydjmain.Width Then
                 dragwithhydjlist2 = True
             Else
                 dragwithhydjlist2 = False
             End If
-            If Me.Top >= hydjlist.Top - Me.Height And Me.Top <= hydjlist.Top + hydjlist.Height And Me.Left >= hydjlist.Left - Me.Width And Me.Left <= hydjlist.Left + hydjlist.Width Then
+            If (Me.Top >= hydjlist.Top - Me.Height And Me.Top <= hydjlist.Top + hydjlist.Height And Me.Left >= hydjlist.Left - Me.Width And Me.Left <= hydjlist.Left + hydjlist.Width) Or dragwithhydjlist2 = True Then
                 dragwithhydjlist2 = True
             Else
                 dragwithhydjlist2 = False
