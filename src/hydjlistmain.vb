@@ -77,11 +77,11 @@ Public Class hydjlistmain
             Else
                 If RadioButton1.Checked = True Then
                     str11 = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj  " & _
-                    " from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.pssj>GETDATE()  and b.zfrq>GETDATE()   and b.czrq between  '" & stdate & "' and '" & enddate & "' and  " & sql & " like '%" & findstr & "%'   order by b.hyid desc "
+                    " from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.zfrq>GETDATE()   and b.czrq between  '" & stdate & "' and '" & enddate & "' and  " & sql & " like '%" & findstr & "%'   order by b.hyid desc "
 
                 Else
                     str11 = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj  " & _
-                        " from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.pssj>GETDATE()  and b.zfrq>GETDATE()   and b.hysj between  '" & stdate & "' and '" & enddate & "' and  " & sql & " like '%" & findstr & "%'   order by b.hyid desc "
+                        " from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.zfrq>GETDATE()   and b.hysj between  '" & stdate & "' and '" & enddate & "' and  " & sql & " like '%" & findstr & "%'   order by b.hyid desc "
                 End If
             End If
         End If
