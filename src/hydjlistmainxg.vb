@@ -55,9 +55,9 @@ Public Class hydjlistmainxg
 
 
                 If RadioButton1.Checked Then
-                    sql = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj   from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.pssj>GETDATE()     and b.czrq between  '" & dtime1 & "' and '" & dtime2 & "' and  " & select_seh & " like '%" & select_word & "%'   order by b.hyid desc "
+                    sql = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj   from bm_czy a,dj_hydjb b where a.czybm=b.czybm     and b.czrq between  '" & dtime1 & "' and '" & dtime2 & "' and  " & select_seh & " like '%" & select_word & "%'   order by b.hyid desc "
                 Else
-                    sql = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj   from bm_czy a,dj_hydjb b where a.czybm=b.czybm and b.pssj>GETDATE()     and b.hysj between  '" & dtime1 & "' and '" & dtime2 & "' and  " & select_seh & " like '%" & select_word & "%'   order by b.hyid desc "
+                    sql = "select b.hyid,b.hybh,b.czrq,a.czy,b.tzdw,b.hymc,b.hysj,b.hydz,b.tzfs,b.zcld,b.ldhm,b.jhr,b.hynr,b.zfrq,b.ldps,b.cjr,b.pssj   from bm_czy a,dj_hydjb b where a.czybm=b.czybm     and b.hysj between  '" & dtime1 & "' and '" & dtime2 & "' and  " & select_seh & " like '%" & select_word & "%'   order by b.hyid desc "
 
                 End If
             End If
@@ -136,6 +136,7 @@ Public Class hydjlistmainxg
             DataGridView1.Columns(10).Visible = False
             DataGridView1.Columns(11).Visible = False
             DataGridView1.Columns(16).Visible = False
+            DataGridView1.ResumeLayout()
 
 
             Dim i_tmp As Integer
@@ -315,7 +316,7 @@ Public Class hydjlistmainxg
             getdatadridview()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString)
 
         End Try
 
