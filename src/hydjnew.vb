@@ -445,9 +445,9 @@ Public Class hydjnew
         tmpcjr = Trim(Me.cjrbox.Text)
         ' tmppssj only reaches the database on insert through savehydj. The update path stamps
         ' pssj separately from the stored value below.
-        If tmpldps <> "" And tmppssj = "9999-12-31" Then
+        If tmpldps <> "" And (tmppssj = "" Or tmppssj = "9999-12-31") Then
             tmppssj = Now()
-        Else
+        ElseIf tmpldps = "" Then
             tmppssj = "9999-12-31"
         End If
         If tmptzdw = "" Or tmphydz = "" Then
@@ -467,6 +467,7 @@ Public Class hydjnew
 
                 result = MsgBox("请确认是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
                 If result = MsgBoxResult.No Then
+                    drm.Close()
                     Exit Sub
                 End If
                 savehydj()
@@ -599,6 +600,7 @@ Public Class hydjnew
             End If
             drm.Close()
         Catch ex As Exception
+            MsgBox("保存出错。" & ex.Message.ToString, MsgBoxStyle.Critical, "提示信息")
 
         End Try
 
@@ -748,6 +750,7 @@ Public Class hydjnew
                 myrec.Width = pagewidth
                 myrec.Height = pageheight
                 e.Graphics.DrawImage(myimage, myrec) '打印图片
+                myimage.Dispose()
 
                 Dim fontt1 As New Font("宋体", 22, FontStyle.Bold)
                 Dim str1Size As New Size
@@ -824,6 +827,7 @@ Public Class hydjnew
             End If
             drm1.Close()
         Catch ex As Exception
+            If drm1 IsNot Nothing Then drm1.Close()
             MsgBox("PrintDocument1_PrintPage打印单号（" & tmphybh & "）会议登记出错，请重新再试！" & ex.Message.ToString, MsgBoxStyle.Critical, "提示信息")
         End Try
         
@@ -1013,7 +1017,6 @@ Public Class hydjnew
 
         Try
             tmphybh = getcurhybh(czybmid_qj)  '获取会议编号
-            hybhLabel.Text = tmphybh  '将当前的会议单号赋值到窗口中
 
             conntosql()  '联接数据库
             oleDbCommand2.Connection = oleDbConnection1
@@ -1037,6 +1040,7 @@ Public Class hydjnew
             oleDbCommand2.Parameters.AddWithValue("?", tmpldps)
             oleDbCommand2.Parameters.AddWithValue("?", tmpcjr)
             oleDbCommand2.ExecuteNonQuery()
+            hybhLabel.Text = tmphybh  '将当前的会议单号赋值到窗口中
             djnrxgbj = False
             writetolog(czy_qj & "新建会议登记表" & tmphybh)
             '没有其原记录插入任务
@@ -1088,6 +1092,7 @@ Public Class hydjnew
             AddHandler Me.PrintDoc.PrintPage, AddressOf PrintDocument1_PrintPage
             Me.PrintDoc.Print()   '调用打印事件函数的 Document.Print()方法将调用打印事件函数
         Catch ex As Exception
+            MsgBox("保存会议登记出错。" & ex.Message.ToString, MsgBoxStyle.Critical, "提示信息")
 
         End Try
 
@@ -1231,6 +1236,7 @@ Public Class hydjnew
             conn.ExecuteNonQuery()
             MsgBox("已发送短信给参加人。", MsgBoxStyle.Information, "发送提示")
         Catch ex As Exception
+            MsgBox("发送短信出错，未生成短信通知。" & ex.Message.ToString, MsgBoxStyle.Critical, "发送提示")
 
         End Try
        
