@@ -86,6 +86,7 @@ Public Class hydjset
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
         End Try
     End Sub
 
