@@ -68,6 +68,7 @@ Public Class hydjsms
             End If
         Catch ex As Exception
             MsgBox("发送前数据检测不通过，请核对！", MsgBoxStyle.Critical, "提示信息")
+            retcode = False
         End Try
         Return retcode
     End Function
@@ -309,7 +310,7 @@ Public Class hydjsms
         End If
 
         Dim hxjg As MsgBoxResult
-        hxjg = MsgBox("请确认是否发送？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+        hxjg = MsgBox("请确认是否发送？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
         If hxjg = MsgBoxResult.No Then '如点否，则跳出
             Exit Sub
         End If
