@@ -111,9 +111,9 @@ Public Class mangersms
         Dim oledbcm As OleDb.OleDbCommand
 
         sqlstring1 = DateTimePicker1.Text
-        ' The end date gets a time so BETWEEN takes in that day up to 23:59. With the date alone
+        ' The end date gets a time so BETWEEN takes in that day up to 23:59:59. With the date alone
         ' it would stop at midnight at the start of the day.
-        sqlstring2 = DateTimePicker2.Text & " 23:59:00"
+        sqlstring2 = DateTimePicker2.Text & " 23:59:59"
         byhy = Trim(hybhbox.Text)
 
         ' keyfield is only set for named fields. Index 0 ("all") takes the five-column OR query
@@ -244,6 +244,7 @@ Public Class mangersms
                     DataGridView1.Rows(i - 1).Cells(8).Value = "发送失败"
                 End If
             Next
+            DataGridView1.ResumeLayout()
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
@@ -286,6 +287,7 @@ Public Class mangersms
             getdatadridview1()
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
 
     End Sub
@@ -321,6 +323,7 @@ Public Class mangersms
             getdatadridview1()
 
         Catch ex As Exception
+            MsgBox(ex.Message.ToString)
         End Try
 
     End Sub
