@@ -104,7 +104,7 @@ Public Class mangertask
     ''' <summary>
     ''' Fills the grid with tasks not yet voided whose czrq falls in the picked date range and whose
     ''' chosen field contains the keyword. With no error it always runs the query and refills the
-    ''' grid; any exception is swallowed and the grid keeps its old contents.
+    ''' grid; any exception is shown in a message and the grid keeps its old contents.
     ''' </summary>
     Private Sub getdatadridview2()
 
@@ -260,7 +260,7 @@ Public Class mangertask
             Next
 
         Catch ex As Exception
-
+            MsgBox("查询任务出错：" & ex.Message, MsgBoxStyle.Critical, "错误提示")
 
         End Try
     End Sub
@@ -285,8 +285,8 @@ Public Class mangertask
 
             command1.Connection = oleDbConnection1
 
-            ' Each update runs on its own. If one fails, earlier rows stay voided and the message,
-            ' log entry and refresh are skipped.
+            ' Each update runs on its own. If one fails, earlier rows stay voided and the error is
+            ' reported with the count done so far.
             For i = 0 To DataGridView2.Rows.Count - 1
                 If DataGridView2.Rows(i).Selected Then
                     ' Cells(0) is rwid because it is the first column of the query.
@@ -310,6 +310,9 @@ Public Class mangertask
             getdatadridview2()
 
         Catch ex As Exception
+            MsgBox("作废了 " & Str(cnt) & " 条任务后出错：" & ex.Message, MsgBoxStyle.Critical, "作废提示")
+            If cnt > 0 Then writetolog(czy_qj & "作废了 " & Str(cnt) & " 条未结束任务，出错：" & ex.Message)
+            getdatadridview2()
 
         End Try
 
@@ -356,6 +359,9 @@ Public Class mangertask
             getdatadridview2()
 
         Catch ex As Exception
+            MsgBox("发送了 " & Str(cnt) & " 条任务短信后出错：" & ex.Message, MsgBoxStyle.Critical, "错误提示")
+            If cnt > 0 Then writetolog(czy_qj & "发送了 " & Str(cnt) & " 条任务短信，出错：" & ex.Message)
+            getdatadridview2()
 
         End Try
     End Sub
