@@ -165,6 +165,7 @@ Public Class qunzuset
         CheckBox1.Checked = True
         CheckBox2.Checked = True
         xzxgbj = True
+        PictureBox3.Enabled = True
         ' Only czyqx_qj = 2 may mark a group shared. Everyone else creates unshared groups.
         If czyqx_qj <> 2 Then
             CheckBox1.Checked = False
@@ -258,6 +259,7 @@ Public Class qunzuset
                 getdatadridview()
             End If
         Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "提示信息")
         End Try
 
     End Sub
@@ -319,7 +321,7 @@ Public Class qunzuset
             Exit Sub
         End If
         Dim dialog As MsgBoxResult
-        dialog = MsgBox("请确认是否删除所选群组？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical, "提示信息")
+        dialog = MsgBox("请确认是否删除所选群组？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示信息")
         If dialog = MsgBoxResult.No Then
             Exit Sub
         End If
@@ -333,6 +335,7 @@ Public Class qunzuset
             MsgBox("删除群组成功！", MsgBoxStyle.Information, "保存提示")
             getdatadridview()
         Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "提示信息")
         End Try
 
 
@@ -435,7 +438,7 @@ Public Class qunzuset
             sqlcmd.ExecuteNonQuery()
 
             If sjklx = "access" Then
-                strSql = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY  CLUSTERED (id)"
+                strSql = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY (id)"
             Else
                 strSql = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY  CLUSTERED (id)"
             End If
