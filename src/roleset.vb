@@ -26,6 +26,7 @@ Public Class roleset
                 ryxzdgv.Items.Add(Trim(mydtb.Rows(i).Item(0).ToString) & "、" & Trim(mydtb.Rows(i).Item(1).ToString))
             Next
         Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "提示信息")
         End Try
     End Sub
     Private Sub getdatadridview()
@@ -179,7 +180,7 @@ Public Class roleset
                 ' This value becomes the new role's rid and is also used for each of its module
                 ' links.
                 maxid = getmaxroleid()
-                olecmd.CommandText = "insert into xt_role(rid,rname,qybj) values(" & maxid & ",?,1)"
+                olecmd.CommandText = "insert into xt_role(rid,rname,qybj) values(" & maxid & ",?," & qzstate & ")"
                 olecmd.Parameters.AddWithValue("?", Trim(qzmcbox.Text))
                 olecmd.ExecuteNonQuery()
                 ' Clear the parameter so the following inserts, which have no placeholder, are not
@@ -199,7 +200,11 @@ Public Class roleset
                 ' Reloading the grid reselects a row, which re-ticks the list from the database.
                 getdatadridview()
             Else
-                olecmd.CommandText = "update xt_role set rname=? where rid=" & CInt(DataGridView1.CurrentRow.Cells(3).Value)
+                If exitrolemc(Trim(qzmcbox.Text), CInt(DataGridView1.CurrentRow.Cells(3).Value)) Then
+                    MsgBox("角色名称已存在，请修改！", MsgBoxStyle.Exclamation, "提示信息")
+                    Exit Sub
+                End If
+                olecmd.CommandText = "update xt_role set rname=?,qybj=" & qzstate & " where rid=" & CInt(DataGridView1.CurrentRow.Cells(3).Value)
                 olecmd.Parameters.AddWithValue("?", Trim(qzmcbox.Text))
                 olecmd.ExecuteNonQuery()
                 olecmd.Parameters.Clear()
@@ -261,6 +266,7 @@ Public Class roleset
             MsgBox("操作成功！如果角色未删除，请检查" & vbCrLf & "操作员设置中是否已分配该角色！", MsgBoxStyle.Information, "删除提示")
             getdatadridview()
         Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "提示信息")
 
         End Try
     End Sub
