@@ -180,6 +180,8 @@ Public Class shiwuchulibl1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            Me.DataGridView1.ResumeLayout()
         End Try
     End Sub
 
@@ -389,7 +391,8 @@ Public Class shiwuchulibl1
             writetolog(czy_qj & "作废了 " & Str(rtnstr) & " 个事务登记")
             getdatadridview()
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString & vbCrLf & "已作废 " & Str(rtnstr) & " 个事务登记", MsgBoxStyle.Exclamation, "提示信息")
+            getdatadridview()
         End Try
     End Sub
 
