@@ -375,7 +375,9 @@ Public Class shiwuchulixg
             getdatadridview()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message.ToString & vbCrLf & "已作废 " & Str(c) & " 个事务登记", MsgBoxStyle.Exclamation, "提示信息")
+            writetolog(czy_qj & "作废事务登记出错，已作废 " & Str(c) & " 个事务登记")
+            getdatadridview()
         End Try
     End Sub
 
