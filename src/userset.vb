@@ -303,6 +303,7 @@ Public Class userset
                     Next
                 End If
             Catch ee As Exception
+                If drs IsNot Nothing Then drs.Close()
                 MsgBox(ee.Message.ToString)
             End Try
         End If
