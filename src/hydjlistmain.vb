@@ -16,10 +16,10 @@ Public Class hydjlistmain
         Dim table11 As New DataTable
 
         Dim stdate As String = DateTimePicker1.Text
-        ' The end date gets " 23:59" so that BETWEEN covers the whole last day. A picker showing
+        ' The end date gets " 23:59:59" so that BETWEEN covers the whole last day. A picker showing
         ' yyyy-MM-dd would otherwise mean midnight at the start of that day, and meetings later
         ' that day would drop out.
-        Dim enddate As String = DateTimePicker2.Text & " 23:59"
+        Dim enddate As String = DateTimePicker2.Text & " 23:59:59"
 
         Dim findstr As String
         ' The keyword is spliced into quoted SQL literals, so each single quote is doubled to keep

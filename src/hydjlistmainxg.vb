@@ -8,7 +8,7 @@ Public Class hydjlistmainxg
         Dim oleDbCommand1 As System.Data.OleDb.OleDbCommand
         Dim dtime1, dtime2, select_word As String
         dtime1 = DateTimePicker1.Text
-        dtime2 = DateTimePicker2.Text + " 23:59"
+        dtime2 = DateTimePicker2.Text + " 23:59:59"
         select_word = Trim(TextBox1.Text).Replace("'", "''")
         If ComboBox2.Text = "会议编号" Then
             select_seh = "b.hybh"

@@ -117,9 +117,9 @@ Public Class mangertask
         Dim sql1, strr1, strr2, strr3 As String
 
         strr1 = DateTimePicker1.Text
-        ' The pickers show yyyy-MM-dd, so the end bound becomes that day at 23:59:00 and records
+        ' The pickers show yyyy-MM-dd, so the end bound becomes that day at 23:59:59 and records
         ' made during that day are included.
-        strr2 = DateTimePicker2.Text & " 23:59:00"
+        strr2 = DateTimePicker2.Text & " 23:59:59"
         strr3 = Trim(hybhbox.Text)
 
         ' str stays Nothing for the first item; it is only spliced in by the single-field

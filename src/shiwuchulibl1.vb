@@ -9,9 +9,9 @@ Public Class shiwuchulibl1
         Dim da As New OleDb.OleDbDataAdapter
 
         lcstart = Me.DateTimePicker1.Text
-        ' Appending " 23:59" stretches the end bound to the last minute of the chosen day, so
+        ' Appending " 23:59:59" stretches the end bound to the last second of the chosen day, so
         ' tasks on that day fall inside BETWEEN.
-        lcend = Me.DateTimePicker2.Text + " 23:59"
+        lcend = Me.DateTimePicker2.Text + " 23:59:59"
         lstxt = Trim(Me.TextBox1.Text)
 
         If ComboBox2.Text = "事务编号" Then

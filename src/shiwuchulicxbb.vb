@@ -17,9 +17,9 @@ Public Class shiwuchulicxbb
         Dim mytable1 As DataTable = New DataTable
         Dim ksrq, jsrq, gjz As String
         ksrq = DateTimePicker1.Text
-        ' Appending " 23:59" makes the end day count: a task registered at 15:30 on the picked end
+        ' Appending " 23:59:59" makes the end day count: a task registered at 15:30 on the picked end
         ' day still falls inside BETWEEN.
-        jsrq = DateTimePicker2.Text + " 23:59"
+        jsrq = DateTimePicker2.Text + " 23:59:59"
         gjz = Trim(TextBox1.Text)
 
         If ComboBox2.Text = "事务编号" Then aa = "b.swbh"

@@ -9,9 +9,9 @@ Public Class shiwuchulixg
         Dim startrqtj, endrqtj As String
         Dim guanjianzi As String
         startrqtj = DateTimePicker1.Text
-        ' The end date gets " 23:59" so that the whole last day falls inside BETWEEN. Without it,
+        ' The end date gets " 23:59:59" so that the whole last day falls inside BETWEEN. Without it,
         ' the range would stop at midnight at the start of that day.
-        endrqtj = DateTimePicker2.Text & " 23:59"
+        endrqtj = DateTimePicker2.Text & " 23:59:59"
         guanjianzi = Trim(Me.TextBox1.Text)
         If ComboBox2.Text = "事务编号" Then tiaojianstr = "b.swbh"
         If ComboBox2.Text = "登 记 人" Then tiaojianstr = "a.czy"
