@@ -465,7 +465,7 @@ Public Class hydjnew
             ' then generates the number.
             If drm.HasRows = False Then
 
-                result = MsgBox("请确认是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+                result = MsgBox("请确认是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
                 If result = MsgBoxResult.No Then
                     drm.Close()
                     Exit Sub

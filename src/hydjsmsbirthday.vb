@@ -63,7 +63,7 @@ Public Class hydjsmsbirthday
         End If
 
         Dim hxjg As MsgBoxResult
-        hxjg = MsgBox("请确认是否发送？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+        hxjg = MsgBox("请确认是否发送？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
         If hxjg = MsgBoxResult.No Then '如点否，则跳出
             Exit Sub
         End If

@@ -262,7 +262,7 @@ Public Class mangersms
             conntosql()
             ' The connection is opened before the prompt. Answering No leaves without running any
             ' update or writing to the log.
-            Dim result As MsgBoxResult = MsgBox("请确认是否作废所选未发送短信？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+            Dim result As MsgBoxResult = MsgBox("请确认是否作废所选未发送短信？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
 
             If result = MsgBoxResult.No Then
                 Exit Sub
@@ -300,7 +300,7 @@ Public Class mangersms
         Try
 
             conntosql()
-            Dim result As MsgBoxResult = MsgBox("请确认是否重新发送短信？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+            Dim result As MsgBoxResult = MsgBox("请确认是否重新发送短信？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
 
             If result = MsgBoxResult.No Then
                 Exit Sub

@@ -277,7 +277,7 @@ Public Class mangertask
         cnt = 0
         Try
             Call conntosql()
-            Dim result1 As MsgBoxResult = MsgBox("请确认是否作废所选任务？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "提示信息")
+            Dim result1 As MsgBoxResult = MsgBox("请确认是否作废所选任务？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "提示信息")
             If result1 = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -330,7 +330,7 @@ Public Class mangertask
         cnt = 0
         Try
             Call conntosql()
-            Dim result1 As MsgBoxResult = MsgBox("请确认是否立即发送所选任务短信？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "提示信息")
+            Dim result1 As MsgBoxResult = MsgBox("请确认是否立即发送所选任务短信？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "提示信息")
             If result1 = MsgBoxResult.No Then
                 Exit Sub
             End If

@@ -251,7 +251,7 @@ Public Class roleset
             Exit Sub
         End If
         Dim msstr As MsgBoxResult
-        msstr = MsgBox("请确认是否删除所选角色？" & vbCrLf & "该角色确保未分配！", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示信息")
+        msstr = MsgBox("请确认是否删除所选角色？" & vbCrLf & "该角色确保未分配！", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "提示信息")
         If msstr = vbNo Then
             Exit Sub
         End If

@@ -497,7 +497,7 @@ Public Class shiwuchuli
                 myread = comm.ExecuteReader
                 ' An empty number on a new form also finds no row, so it takes this path.
                 If Not myread.HasRows Then   '新增
-                    myyn = MsgBox("请确认是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "提示信息")
+                    myyn = MsgBox("请确认是否保存？", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "提示信息")
                     If myyn = MsgBoxResult.No Then
                         Exit Sub
                     End If
@@ -1320,7 +1320,7 @@ Public Class shiwuchuli
             Exit Sub
         End If
 
-        myyn = MsgBox("是否办结事务单？" + vbCrLf + vbCrLf + "办结后该事务单将无法修改，请确认！", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "办结提示")
+        myyn = MsgBox("是否办结事务单？" + vbCrLf + vbCrLf + "办结后该事务单将无法修改，请确认！", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "办结提示")
         If myyn = MsgBoxResult.No Then
             Exit Sub
         End If
