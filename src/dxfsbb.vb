@@ -201,6 +201,7 @@ Public Class dxfsbb
                 DataGridView1.Rows(i - 1).Selected = False
             Next
             writetolog(czy_qj & "查询短信发送情况")
+            DataGridView1.ResumeLayout()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

@@ -141,6 +141,7 @@ Public Class dxjsbb
                 DataGridView1.Rows(i - 1).Selected = False
             Next
             writetolog(czy_qj & "查询短信接收情况")
+            DataGridView1.ResumeLayout()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

@@ -194,6 +194,7 @@ Public Class hydjlistmain
             ' The search is logged only when the load succeeded; failures go to the message box
             ' instead.
             Call writetolog(Module1.czy_qj & "查询会议登记情况")
+            DataGridView1.ResumeLayout()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

@@ -258,6 +258,7 @@ Public Class mangertask
                 If DataGridView2.Rows(i - 1).Cells(9).Value = "m" Then DataGridView2.Rows(i - 1).Cells(9).Value = "月"
                 If DataGridView2.Rows(i - 1).Cells(9).Value = "w" Then DataGridView2.Rows(i - 1).Cells(9).Value = "周"
             Next
+            DataGridView2.ResumeLayout()
 
         Catch ex As Exception
             MsgBox("查询任务出错：" & ex.Message, MsgBoxStyle.Critical, "错误提示")

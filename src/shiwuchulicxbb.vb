@@ -167,6 +167,7 @@ Public Class shiwuchulicxbb
             Next
             '写入日志
             writetolog(czy_qj + "查询事务登记情况")
+            DataGridView1.ResumeLayout()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

@@ -183,6 +183,7 @@ Public Class shiwuchulixg
             Next
 
             writetolog(czy_qj & "查询事务登记情况")
+            DataGridView1.ResumeLayout()
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
