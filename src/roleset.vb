@@ -357,7 +357,7 @@ Public Class roleset
             olecmd.ExecuteNonQuery()
 
             If sjklx = "access" Then
-                sqlstring = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY  CLUSTERED (id)"
+                sqlstring = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY (id)"
 
             Else
                 sqlstring = "ALTER TABLE bm_qz ADD CONSTRAINT PK_BM_QZ PRIMARY KEY  CLUSTERED (id)"
