@@ -606,7 +606,7 @@ Public Class shiwuchuli
                 myread.Close()
 
             Catch ex As Exception
-
+                MsgBox("保存出错。" & ex.Message.ToString, MsgBoxStyle.Critical, "提示信息")
             End Try
         End If
     End Sub
