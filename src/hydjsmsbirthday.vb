@@ -32,6 +32,7 @@ Public Class hydjsmsbirthday
             End If
         Catch ex As Exception
             MsgBox("发送前数据检测不通过，请核对！", MsgBoxStyle.Critical, "提示信息")
+            retcode = False
         End Try
         Return retcode
     End Function
