@@ -96,6 +96,11 @@ Public Class AdminTests
         Assert.Contains("修改角色成功！", Messages)
         Assert.Equal("短信员", Sql("select rname from xt_role where rid = 2"))
         Assert.Equal("11,16", Sql("select string_agg(mkxh::text, ',' order by mkxh) from xt_mkroledy where rid = 2"))
+        ClickCell(f.DataGridView1, rowof(f.DataGridView1, 1, "短信员"))
+        f.qzmcbox.Text = "系统管理员"
+        Click(f.PictureBox3)
+        Assert.Contains("角色名称已存在，请修改！", Messages)
+        Assert.Equal("短信员", Sql("select rname from xt_role where rid = 2"))
 
         ClickCell(f.DataGridView1, rowof(f.DataGridView1, 1, "短信员"))
         Click(f.PictureBox2)
@@ -106,8 +111,12 @@ Public Class AdminTests
         Click(f.PictureBox1)
         f.qzmcbox.Text = "查询员"
         tick(f.ryxzdgv, "11、会议登记", "12、登记查询")
+        Click(f.CheckBox2)
         Click(f.PictureBox3)
         Assert.Equal("11,12", Sql("select string_agg(mkxh::text, ',' order by mkxh) from xt_mkroledy where rid = 2"))
+        ' Saved as not enabled, it leaves the list.
+        Assert.Equal(0, Sql("select qybj from xt_role where rid = 2"))
+        Assert.Equal(1, f.DataGridView1.Rows.Count)
     End Sub
 
     <Fact>
@@ -303,6 +312,14 @@ Public Class AdminTests
         Assert.False(f.PictureBox3.Enabled)
         Assert.False(f.PictureBox2.Enabled)
         Assert.False(f.CheckBox1.Enabled)
+        ' A new group of one's own can still be saved.
+        Click(f.PictureBox1)
+        Assert.True(f.PictureBox3.Enabled)
+        f.qzmcbox.Text = "我的组"
+        tick(f.ryxzdgv, "张三")
+        Click(f.PictureBox3)
+        Assert.Contains("新增群组成功！", Messages)
+        Assert.Equal(1L, Sql("select count(*) from bm_qz where qzmc = '我的组' and czybm = 1"))
     End Sub
 
     <Fact>

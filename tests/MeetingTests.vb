@@ -260,6 +260,7 @@ Public Class MeetingTests
         Dim f As hydjnew = Open(hybh)
         Assert.Equal("张三", f.cjrbox.Text)
         f.hydzbox.Text = "五楼会议室"
+        f.ldpsbox.Text = "同意"
         Click(f.PictureBox8)
         Pump()
         Assert.Equal(2L, Sql("select count(*) from dj_task", "hyinfo"))
@@ -279,6 +280,11 @@ Public Class MeetingTests
         Click(main.PictureBox8)
         Pump()
         Assert.Equal(1, Forms.hydjlistmainxg.DataGridView1.Rows.Count)
+        ' The approved meeting is found by a field too.
+        Forms.hydjlistmainxg.ComboBox2.SelectedItem = "参加人"
+        Forms.hydjlistmainxg.TextBox1.Text = "张三"
+        Click(Forms.hydjlistmainxg.PictureBox2)
+        Assert.Equal(1, Forms.hydjlistmainxg.DataGridView1.Rows.Count)
         Assert.Equal(0L, Sql("select count(*) from dj_hydjb"))
         Assert.DoesNotContain(Messages, Function(m) m.Contains("出错") OrElse m.Contains("Width"))
     End Sub
@@ -297,6 +303,7 @@ Public Class MeetingTests
         Assert.Equal({"无需要打印的会议单，请核对！", "无选择的会议单，请核对！", "无当前会议单，请核对！", "请输入通知单位名称！", "通知单位和会议地址不能为空！"}, Messages.Skip(Messages.Count - 5).ToArray())
         f.tzdwbox.Text = "县政府办"
         f.hydzbox.Text = "三楼会议室"
+        f.ldpsbox.Text = "同意"
         Answer = DialogResult.No
         Click(f.PictureBox8)
         Assert.Contains("请确认是否保存？", Messages)
@@ -305,6 +312,8 @@ Public Class MeetingTests
         Click(f.PictureBox8)
         Pump()
         Assert.Equal("BH_1", f.hybhLabel.Text)
+        ' The approval keeps the time stamped at the first try.
+        Assert.Equal(1L, Sql("select count(*) from dj_hydjb where pssj < now()"))
         Assert.Equal(0L, Sql("select count(*) from dj_task"))
         Click(f.PictureBox18)
         Assert.Contains("该会议参加人未指定。", Messages)
