@@ -319,7 +319,7 @@ Public Class shiwuchulibl1
             conntosql()
 
             ' Confirmation is asked before any row is touched. Answering No changes nothing.
-            ans = MsgBox("只能作废自己登记的事务，" & vbCrLf & "请确认是否作废所选事务登记？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, MsgBoxStyle), "提示信息")
+            ans = MsgBox("只能作废自己登记的事务，" & vbCrLf & "请确认是否作废所选事务登记？", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "提示信息")
             If ans = vbNo Then
                 Exit Sub
             End If
@@ -332,7 +332,7 @@ Public Class shiwuchulibl1
                 If Me.DataGridView1.Rows(i).Selected = True Then '如果被选择了,
 
                     If Trim(Me.DataGridView1.Rows(i).Cells(3).Value.ToString) <> czy_qj Then
-                        MsgBox("只能作废自己登记的事务，" & vbCrLf & "请重新选择事务登记？", CType(MsgBoxStyle.Exclamation, MsgBoxStyle), "提示信息")
+                        MsgBox("只能作废自己登记的事务，" & vbCrLf & "请重新选择事务登记？", MsgBoxStyle.Exclamation, "提示信息")
                         Exit Sub
                     End If
 
@@ -387,7 +387,7 @@ Public Class shiwuchulibl1
 
             Next
             ' rtnstr counts only rows that were really voided, not every selected row.
-            MsgBox("成功作废了 " & Str(rtnstr) & " 个事务登记！", CType(MsgBoxStyle.Information, MsgBoxStyle), "作废提示")
+            MsgBox("成功作废了 " & Str(rtnstr) & " 个事务登记！", MsgBoxStyle.Information, "作废提示")
             writetolog(czy_qj & "作废了 " & Str(rtnstr) & " 个事务登记")
             getdatadridview()
         Catch ex As Exception
@@ -399,7 +399,7 @@ Public Class shiwuchulibl1
     Private Sub PictureBox9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
         ' With no rows there is nothing to export, so Excel is never started.
         If Me.DataGridView1.Rows.Count = 0 Then
-            MsgBox("无查询结果，请确认。", CType(MsgBoxStyle.Information, MsgBoxStyle), "提示信息")
+            MsgBox("无查询结果，请确认。", MsgBoxStyle.Information, "提示信息")
             Exit Sub
         End If
         Dim objApp As Excel.Application
@@ -447,7 +447,7 @@ Public Class shiwuchulibl1
             writetolog(czy_qj & "导出事务登记情况表")
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, CType(MsgBoxStyle.Exclamation, MsgBoxStyle), "提示信息")
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "提示信息")
 
         End Try
 
