@@ -149,7 +149,6 @@ Public Class roleset
         Dim qzstate As Integer
         Dim olecmd As New OleDbCommand
         Dim maxid As Integer
-        Dim myex As Exception
         ' A role must grant at least one module.
         If ryxzdgv.CheckedItems.Count = 0 Then
 
@@ -224,8 +223,7 @@ Public Class roleset
                 getdatadridview()
             End If
         Catch ex As Exception
-            myex = ex
-            MsgBox(myex.ToString)
+            MsgBox(ex.ToString)
 
         End Try
 
