@@ -126,7 +126,7 @@ Public Class bmryxxdr
                 '导入部门信息
                 Dim front As String
                 Dim front1 As Integer
-                Dim color2 As OleDbDataReader
+                Dim bmdr As OleDbDataReader
                 Dim j As Integer
                 Dim exitbm As Boolean
                 Try
@@ -140,9 +140,9 @@ Public Class bmryxxdr
                         sqlcommand.CommandText = "select * from bm_bm where bmmc=?"
                         sqlcommand.Parameters.Clear()
                         sqlcommand.Parameters.AddWithValue("?", front)
-                        color2 = sqlcommand.ExecuteReader
+                        bmdr = sqlcommand.ExecuteReader
                         ' HasRows = 0 is true when no row matched.
-                        If color2.HasRows = 0 Then
+                        If bmdr.HasRows = 0 Then
                             exitbm = getbmxx(front1, 1) <> ""
                             If exitbm Then
                                 ' When getbmxx finds this number already in use, getmaxbmid(0, 0)
@@ -166,7 +166,7 @@ Public Class bmryxxdr
                         End If
                         ' The reader is closed before the next row runs ExecuteReader on the same
                         ' command again.
-                        color2.Close()
+                        bmdr.Close()
 
                     Next
                     MsgBox("部门信息导入成功。")
@@ -185,7 +185,7 @@ Public Class bmryxxdr
                 Dim zw As String
                 Dim sjhm As String
                 Dim cfczybm As Integer
-                Dim color3 As OleDbDataReader
+                Dim czydr As OleDbDataReader
                 Dim j As Integer
                 Dim exitbm As Boolean
                 ' Sheet columns 0 to 6 are number, name, department, gender, birth date, position
@@ -210,9 +210,9 @@ Public Class bmryxxdr
                     sqlcommand.Parameters.Clear()
                     sqlcommand.Parameters.AddWithValue("?", czy)
 
-                    color3 = sqlcommand.ExecuteReader
+                    czydr = sqlcommand.ExecuteReader
                     Try
-                        If color3.HasRows = 0 Then
+                        If czydr.HasRows = 0 Then
                             sqlcommand1.Connection = oleDbConnection1
                             exitbm = exitczybm(czybm)
                             If exitbm = True Then
@@ -249,7 +249,7 @@ Public Class bmryxxdr
                         End If
 
                     Finally
-                        color3.Close()
+                        czydr.Close()
                     End Try
                 Next
                 MsgBox("人员信息导入成功。")
