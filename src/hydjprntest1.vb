@@ -15,7 +15,9 @@ Public Class hydjprntest1
     ''' and print.
     ''' </summary>
     Dim mb As Integer = 1
-    Dim backImage As Image
+    ' Template 1's background until settoorder reads a saved layout, so setpjtp has a page to
+    ' scale when no row is read.
+    Dim backImage As Image = My.Resources.mba
 
 
     ''' <summary>
@@ -457,9 +459,6 @@ Public Class hydjprntest1
         myc14y = Label14.Location.Y / sfy
         myc15x = Label15.Location.X / sfx
         myc15y = Label15.Location.Y / sfy
-        ' The template choice is set before the database write, so it stays changed even if the
-        ' write fails.
-        My.Settings.Item("hyddygs") = mb
 
         Try
 
@@ -481,9 +480,11 @@ Public Class hydjprntest1
                 oleDbCommand2.ExecuteNonQuery()
             End If
             mya.Close()
+            ' The template choice changes only once its layout is stored.
+            My.Settings.Item("hyddygs") = mb
             MsgBox("打印格式保存成功。", MsgBoxStyle.OkOnly, "提示信息")
         Catch ex As Exception
-
+            MsgBox("打印格式保存出错，请重新再试！" & ex.Message.ToString, MsgBoxStyle.Critical, "提示信息")
         End Try
     End Sub
 

@@ -201,5 +201,10 @@ Public Class MeetingListTests
         Click(p.Button4)
         Pump()
         Assert.Equal(1, pages)
+        Click(p.Button3)
+        Sql("delete from bm_dygs where dygsbm = 2")
+        main.会议单格式设置ToolStripMenuItem.PerformClick()
+        Pump()
+        Assert.True(Forms.hydjprntest1.Visible)
     End Sub
 End Class
