@@ -33,8 +33,6 @@ Public Class chaxunyuee
     Private Sub chaxunyuee_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call setwinpostion(Me)
 
-        ' waittime is set only here, so a later query in the same window counts down from whatever
-        ' is left.
         waittime = 80
         Label1.Text = "当前余额为：" & Trim(Str(gethfye())) & "元，" & vbNewLine & "查询最新余额请发送查询短信。"
     End Sub
@@ -81,6 +79,9 @@ Public Class chaxunyuee
                     ' the first.
                     TOHFYEString.CommandText = "update dj_hfye set ye= " & CDbl(returntext)
                     TOHFYEString.ExecuteNonQuery()
+                Else
+                    ' A reply whose amount is not a number counts as no reply.
+                    returntext = "0"
                 End If
 
             End If
@@ -145,6 +146,8 @@ procede:
         End Try
         ' This runs even if the insert failed, so the countdown starts anyway.
         PictureBox1.Visible = False
+        ' Each query waits the full time for its own reply.
+        waittime = 80
         Label1.Text = "最新话费余额正在查询中，请稍等(" & Str(waittime) & "秒)"
         ' One tick per second, matching the seconds shown in Label1.
         Timer1.Interval = 1000

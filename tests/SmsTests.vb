@@ -218,6 +218,8 @@ Public Class SmsTests
         Click(f.PictureBox2)
         Assert.Equal("移动10086短信返回最新话费余额  12.5 元。", f.Label1.Text)
         Assert.Equal(1L, Sql("select count(*) from dj_log where nr = '管理员发送查询余额短信'"))
+        Click(f.PictureBox1)
+        Assert.Equal("最新话费余额正在查询中，请稍等( 80秒)", f.Label1.Text)
     End Sub
 
     <Fact>
@@ -226,12 +228,14 @@ Public Class SmsTests
         Dim f As chaxunyuee = Global.会议管理系统.My.MyProject.Forms.chaxunyuee
         f.Show()
         Pump()
-        Sql("insert into dj_sms (fsh, fsrq, dxnr) values ('10086', localtimestamp - interval '1 day', '本机当前可用余额99.00元'), ('10010', localtimestamp, '可用余额5元')")
+        Sql("insert into dj_sms (fsh, fsrq, dxnr) values ('10086', localtimestamp - interval '1 day', '本机当前可用余额99.00元'), ('10010', localtimestamp, '可用余额5元'), ('10086', localtimestamp, '本机当前可用余额为12.50元')")
         Click(f.PictureBox1)
         countdown(f)
         Assert.False(f.Timer1.Enabled)
         Assert.Equal("最新话费余额正在查询中，请稍等( 0秒)", f.Label1.Text)
         Assert.Equal(0.0, Sql("select ye from dj_hfye"))
+        Click(f.PictureBox2)
+        Assert.Equal("移动10086短信返回最新话费余额  0 元。", f.Label1.Text)
     End Sub
 
     ' Sends a message now from 发送短信, as the logged-in operator.
