@@ -97,6 +97,10 @@ Public Class czyset
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim mycommand1 As New OleDb.OleDbCommand, mycommand2 As New OleDb.OleDbCommand, mydatareader1 As OleDb.OleDbDataReader
+        If czybmbox.Text = "" Then
+            MsgBox("请先选择操作员！", MsgBoxStyle.Exclamation, "提示信息")
+            Exit Sub
+        End If
         Dim BMBM As Integer = CInt(czybmbox.Text)
         Dim DLM As String = Trim(czydlmbox.Text), PWD As String = czypwdbox.Text, RID As Integer
         Dim XM As String = czybox.Text, ROLENAME As String = Trim(czyrolebox.Text)

@@ -40,6 +40,8 @@ Public Class AdminTests
         Login().操作员设置ToolStripMenuItem.PerformClick()
         Dim f As czyset = Global.会议管理系统.My.MyProject.Forms.czyset
         Pump()
+        Click(f.PictureBox1)
+        Assert.Contains("请先选择操作员！", Messages)
         setoperator(f, "张三", "zhangsan", "pw1", "系统管理员")
         Assert.Contains("保存成功！", Messages)
         Dim r As DataRow = Rows("select czydlm, pwd, rid from bm_czy where czybm = 2").Rows(0)
